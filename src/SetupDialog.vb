@@ -1,0 +1,10 @@
+Public Class SetupDialog
+
+    ''' <summary>
+    ''' Closing is all OK does; nothing is saved here.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+
+End Class
