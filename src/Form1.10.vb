@@ -133,7 +133,7 @@ Partial Public Class Form1
         Dim dbl As Double
         ' The day argument carries the time as a fraction, so day 10 at 18:00 UT passes 10.75.
         dbl = Day + norm_time
-        JD = astro.Julday2(Now.Year, Now.Month, dbl, True)
+        JD = astro.Julday2(Year, Month, dbl, True)
 
 
         mylong = GetASCOMVal("Longitude")
@@ -402,6 +402,14 @@ Partial Public Class Form1
         timerstarted = False
         frmAlert.alerttype = alerttype
         frmAlert.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Ten minutes after a temperature alert, the next one may fire.
+    ''' </summary>
+    Private Sub tmr_temp_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmr_temp.Tick
+        b_tempalert = True
+        tmr_temp.Enabled = False
     End Sub
 
     Private Sub chkSim_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSim.CheckedChanged

@@ -467,7 +467,7 @@ Partial Public Class Form1
             End If
 
 
-        Else
+        ElseIf alerttype = 1 Then
             tmr_alert.Enabled = False
             timerstarted = False
         End If
@@ -483,7 +483,7 @@ Partial Public Class Form1
             End If
 
 
-        Else
+        ElseIf alerttype = 2 Then
             tmr_alert.Enabled = False
             timerstarted = False
         End If

@@ -192,7 +192,7 @@ Partial Public Class Form1
 
 #Region "Set Value"
 
-    Private Sub txt_alert_temp_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txt_alert_temp_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_alert_temp.LostFocus
         If Not IsNumeric(Me.txt_alert_temp.Text) Then
             MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr) : txt_alert_temp.Focus() : txt_alert_temp.SelectAll() : Return
         End If
@@ -412,6 +412,21 @@ Partial Public Class Form1
         Dim dec As Single
         Dim val As Single
         Dim dataout As String
+
+        If simamb = True Then
+            ' The same cycle as GetRain's: one degree below the temperature-alert value, then one
+            ' degree above it.
+            If simambcounter < simambmax Then
+                readtemp = CSng(txt_alert_temp.Text) - 1
+            Else
+                readtemp = CSng(txt_alert_temp.Text) + 1
+            End If
+            simambcounter += 1
+            If simambcounter > (simambmax * 2) Then
+                simambcounter = 1
+            End If
+            Exit Function
+        End If
 
         If connected = True Then
 

@@ -418,7 +418,7 @@ Partial Public Class Form1
         Set2 = AddUTOffset(Set2)
 
         CheckValidTime(Rise2)
-        If Rise2.D <= 24 And Rise2.D >= 0 Then
+        If Rise2.D < 24 And Rise2.D >= 0 Then
             Try
                 tmpSunRise2 = New DateTime(DateAndTime.Now.Year, DateAndTime.Now.Month, DateAndTime.Now.Day, Rise2.D, Rise2.M, Floor(Rise2.S))
             Catch ex As Exception

@@ -63,6 +63,12 @@ Partial Public Class Form1
         End If
 
         'Fill comboboxes
+        txtDesc1.Text = RegProfile.GetValue(s_csDriverID, "Desc1", "")
+        txtDesc2.Text = RegProfile.GetValue(s_csDriverID, "Desc2", "")
+        txtDesc3.Text = RegProfile.GetValue(s_csDriverID, "Desc3", "")
+        txtDesc4.Text = RegProfile.GetValue(s_csDriverID, "Desc4", "")
+        txtDesc5.Text = RegProfile.GetValue(s_csDriverID, "Desc5", "")
+        txtDesc6.Text = RegProfile.GetValue(s_csDriverID, "Desc6", "")
         cmbSMSky.Items.Add(RegProfile.GetValue(s_csDriverID, "Desc1", ""))
         cmbSMSky.Items.Add(RegProfile.GetValue(s_csDriverID, "Desc2", ""))
         cmbSMSky.Items.Add(RegProfile.GetValue(s_csDriverID, "Desc3", ""))
@@ -201,6 +207,8 @@ Partial Public Class Form1
         chkFile.Checked = RegProfile.GetValue(s_csDriverID, "LogData", "")
         txtFile.Text = RegProfile.GetValue(s_csDriverID, "LogFolder", "")
         rainhits = GetASCOMVal("RainHits")
+        txtRainVer.Text = RegProfile.GetValue(s_csDriverID, "RainHits", "")
+        trkRange.Value = RegProfile.GetValue(s_csDriverID, "TrackRange", "")
         btnToggle.BackColor = Color.Red
 
     End Sub
@@ -304,6 +312,13 @@ Partial Public Class Form1
         RegProfile.WriteValue(s_csDriverID, "HeavyLevel", txtHeavyLevel.Text)
         RegProfile.WriteValue(s_csDriverID, "LogData", chkFile.Checked)
         RegProfile.WriteValue(s_csDriverID, "LogFolder", txtFile.Text)
+        RegProfile.WriteValue(s_csDriverID, "RainHits", txtRainVer.Text)
+        RegProfile.WriteValue(s_csDriverID, "Desc1", txtDesc1.Text)
+        RegProfile.WriteValue(s_csDriverID, "Desc2", txtDesc2.Text)
+        RegProfile.WriteValue(s_csDriverID, "Desc3", txtDesc3.Text)
+        RegProfile.WriteValue(s_csDriverID, "Desc4", txtDesc4.Text)
+        RegProfile.WriteValue(s_csDriverID, "Desc5", txtDesc5.Text)
+        RegProfile.WriteValue(s_csDriverID, "Desc6", txtDesc6.Text)
 
         'try to redraw
         DrawPlanner(True)

@@ -99,6 +99,7 @@ Partial Public Class Form1
 
             MoonPosition = Moon.GetMoonAltAz(fJD, TSeconds, fLongitude, fLatitude)
             SunPosition = Sun.GetSunAltAz(fJD, TSeconds, fLongitude, fLatitude)
+            MoonInfo = MoonIlluminatedFraction.GetMoonIllumination(fJD)
 
 
             ' The first column is left undrawn so the bars do not paint over the vertical axis
