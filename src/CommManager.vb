@@ -50,9 +50,10 @@ Public Class CommManager
     End Sub
 
     ''' <summary>
-    ''' What has arrived so far, as text.
+    ''' What has arrived so far, as text; "" when nothing has (Mono's ReadExisting would wait).
     ''' </summary>
     Public Function ReadData() As String
+        If port.BytesToRead = 0 Then Return ""
         Return port.ReadExisting()
     End Function
 
@@ -61,7 +62,7 @@ Public Class CommManager
     ''' </summary>
     Public Function ReadBytes() As Byte()
         Dim data(port.BytesToRead - 1) As Byte
-        port.Read(data, 0, data.Length)
+        If data.Length > 0 Then port.Read(data, 0, data.Length)
         Return data
     End Function
 

@@ -208,9 +208,9 @@ Partial Public Class Form1
         Else
             startchar = "C"
         End If
-        ' Once skycounter reaches 9, each sample shifts slots 1..9 down and lands in slot 9, so
-        ' the average covers the last ten samples. Indices up to 9 are used, so skyaverage needs
-        ' at least ten slots.
+        ' Once skycounter reaches 9, the first sample fills slot 9 and each later one shifts slots
+        ' 1..9 down and lands in slot 9, so the average covers the last ten samples. Indices up to
+        ' 9 are used, so skyaverage needs at least ten slots.
         If skycounter = 9 Then
 
             If firsthit = False Then
@@ -220,10 +220,7 @@ Partial Public Class Form1
                 Next
                 firsthit = False
             Else
-                Dim th1 As Integer
-                For th1 = 0 To 8
-                    skyaverage(th1) = skyaverage(th1 + 1)
-                Next
+                firsthit = False
             End If
             skyaverage(9) = tempval3
         Else

@@ -586,10 +586,10 @@ Partial Public Class Form1
 #Region "Comm"
 
     ''' <summary>
-    ''' serportint is used only in the error text; the port opened is the one in cmbComm.Text.
+    ''' Opens COM and the port number that btnConnect read from cmbComm.Text.
     ''' </summary>
     Private Sub Connect(ByVal serportint As Integer)
-        comm.PortName = cmbComm.Text
+        comm.PortName = "COM" & serportint
         comm.BaudRate = "1200"
         comm.DataBits = "8"
         comm.StopBits = "1"

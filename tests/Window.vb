@@ -17,7 +17,7 @@ Module Window
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
         If Global.PelmeNo.My.MyProject.Forms.Form1 IsNot Nothing Then
             Reflect(Global.PelmeNo.My.MyProject.Forms.Form1, "reallyclosing", True)
-            Global.PelmeNo.My.MyProject.Forms.Form1.Close()
+            Answering(Sub() Global.PelmeNo.My.MyProject.Forms.Form1.Close())
             Global.PelmeNo.My.MyProject.Forms.Form1 = Nothing
         End If
         Messages.Clear()
@@ -50,7 +50,7 @@ Module Window
     End Sub
 
     ''' <summary>
-    ''' Calls a private method of an object, or reads or sets a private field.
+    ''' Calls a private method of an object, reads a property, or reads or sets a private field.
     ''' </summary>
     Public Function Reflect(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
         Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
@@ -58,6 +58,8 @@ Module Window
         While type IsNot Nothing
             Dim method As MethodInfo = type.GetMethod(name, flags)
             If method IsNot Nothing Then Return method.Invoke(target, args)
+            Dim prop As PropertyInfo = type.GetProperty(name, flags)
+            If prop IsNot Nothing Then Return prop.GetValue(target)
             Dim field As FieldInfo = type.GetField(name, flags)
             If field IsNot Nothing Then
                 If args.Length = 0 Then Return field.GetValue(target)

@@ -1,0 +1,88 @@
+Public Class SettingsTests
+
+    Private Shared Function Saved() As Form1
+        Dim f As Form1 = Window.Fresh()
+        f.TabControlEX1.SelectedTab = f.TabPageEX4
+        Return f
+    End Function
+
+    Private Shared Sub Save(ByVal f As Form1)
+        Answering(Sub() f.btnSave.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub RainVerificationIsShownAndSaved()
+        Dim f As Form1 = Saved()
+        Assert.Equal("2", f.txtRainVer.Text)
+        f.txtRainVer.Text = "5"
+        Save(f)
+        Assert.Equal("5", Stored("RainHits"))
+    End Sub
+
+    <Fact>
+    Public Sub SkyGraphRangeStartsFromTheProfile()
+        Assert.Equal(2, Window.Fresh().trkRange.Value)
+    End Sub
+
+    <Fact>
+    Public Sub CloudDescriptionsAreSavedAndLoaded()
+        Dim f As Form1 = Saved()
+        f.txtDesc6.Text = "Stars"
+        Save(f)
+        Assert.Equal("Stars", Stored("Desc6"))
+        f.txtDesc6.Text = ""
+        Reflect(f, "LoadSettings")
+        Assert.Equal("Stars", f.txtDesc6.Text)
+        Assert.Contains("Stars", f.cmbSMSky.Items.Cast(Of String)())
+    End Sub
+
+    ''' <summary>
+    ''' Choosing E stores the longitude negative and S the latitude negative; D/M/S come back.
+    ''' </summary>
+    <Fact>
+    Public Sub LocationIsStoredSignedAndLoadedBack()
+        Dim f As Form1 = Saved()
+        f.txtLatD.Text = "33" : f.txtLatM.Text = "52" : f.txtLatS.Text = "12" : f.cmbNS.SelectedIndex = 1
+        f.txtLongD.Text = "151" : f.txtLongM.Text = "12" : f.txtLongS.Text = "36" : f.cmbEW.SelectedIndex = 0
+        Save(f)
+        Assert.Equal(-(33 + 52 / 60 + 12 / 3600), CDbl(Stored("Latitude")), 9)
+        Assert.Equal(-151.21, CDbl(Stored("Longitude")), 9)
+        f.cmbNS.SelectedIndex = 0 : f.cmbEW.SelectedIndex = 1 : f.txtLongD.Text = ""
+        Reflect(f, "LoadSettings")
+        Assert.Equal({"33", "52", "S", "151", "12", "E"}, {f.txtLatD.Text, f.txtLatM.Text, f.cmbNS.Text, f.txtLongD.Text, f.txtLongM.Text, f.cmbEW.Text})
+    End Sub
+
+    <Theory>
+    <InlineData("txtP3", "141")>
+    <InlineData("txtP3", "cloud")>
+    <InlineData("txt_alert_temp", "-141")>
+    Public Sub ThresholdAndAlertValuesOutsideTheRangeAreRefused(ByVal box As String, ByVal value As String)
+        Dim f As Form1 = Saved()
+        Dim t As TextBox = Reflect(f, box)
+        t.Text = value
+        Answering(Sub() Reflect(t, "OnLostFocus", EventArgs.Empty))
+        Assert.Equal({"Enter a value between -140 and +140 (decimals allowed)"}, Window.Messages)
+        t.Text = "0"
+    End Sub
+
+    <Fact>
+    Public Sub ThresholdWithinRangeSetsTheGradeLevel()
+        Dim f As Form1 = Saved()
+        f.txtP5.Text = "17.5"
+        Answering(Sub() Reflect(f.txtP5, "OnLostFocus", EventArgs.Empty))
+        Assert.Empty(Window.Messages)
+        Assert.Equal(18.0F, Reflect(f, "L5"))
+    End Sub
+
+    <Fact>
+    Public Sub ClosingHidesToTrayOpenShowsAndExitEnds()
+        Dim f As Form1 = Window.Fresh()
+        f.Close()
+        Assert.False(f.Visible)
+        Assert.False(f.IsDisposed)
+        f.tsmOpen.PerformClick()
+        Assert.True(f.Visible)
+        f.tsmExit.PerformClick()
+        Assert.True(f.IsDisposed)
+    End Sub
+End Class
