@@ -15,6 +15,9 @@ Module Window
         Dim folder As String = Path.Combine(Path.GetTempPath(), "pelmeno-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", folder)
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not TypeOf open Is Form1 Then open.Dispose()
+        Next
         If Global.PelmeNo.My.MyProject.Forms.Form1 IsNot Nothing Then
             Reflect(Global.PelmeNo.My.MyProject.Forms.Form1, "reallyclosing", True)
             Answering(Sub() Global.PelmeNo.My.MyProject.Forms.Form1.Close())
@@ -77,5 +80,20 @@ Module Window
     Public Function Stored(ByVal name As String) As String
         Dim p As New ASCOM.Helper.Profile With {.DeviceTypeV = "SafetyMonitor"}
         Return p.GetValue("ASCOM.PelmeNoDeluxe.SafetyMonitor", name)
+    End Function
+
+    ''' <summary>
+    ''' Writes a value of the driver's profile, as the Settings tab does.
+    ''' </summary>
+    Public Sub Store(ByVal name As String, ByVal value As String)
+        Dim p As New ASCOM.Helper.Profile With {.DeviceTypeV = "SafetyMonitor"}
+        p.WriteValue("ASCOM.PelmeNoDeluxe.SafetyMonitor", name, value)
+    End Sub
+
+    ''' <summary>
+    ''' The open window of a type, or Nothing.
+    ''' </summary>
+    Public Function Shown(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
     End Function
 End Module
