@@ -6,8 +6,7 @@ Public Class AstroTabTests
     ''' </summary>
     <Fact>
     Public Sub SavedLocationFillsTodaysSunRow()
-        Dim f As Form1 = Window.Fresh()
-        f.TabControlEX1.SelectedTab = f.TabPageEX4
+        Dim f As Form1 = SettingsTab()
         f.txtLatD.Text = "52" : f.txtLatM.Text = "31" : f.txtLatS.Text = "0" : f.cmbNS.SelectedIndex = 0
         f.txtLongD.Text = "13" : f.txtLongM.Text = "24" : f.txtLongS.Text = "0" : f.cmbEW.SelectedIndex = 0
         f.numTimeZone.Value = 1

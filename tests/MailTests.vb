@@ -7,12 +7,6 @@ Imports System.Net.Sockets
 ''' </summary>
 Public Class MailTests
 
-    Private Shared Function Settings() As Form1
-        Dim f As Form1 = Window.Fresh()
-        f.TabControlEX1.SelectedTab = f.TabPageEX4
-        Return f
-    End Function
-
     ''' <summary>
     ''' Runs an action with an SMTP server on a free local port given to the form, and returns what
     ''' the server received.
@@ -45,7 +39,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub TestEmailReachesTheServer()
-        Dim f As Form1 = Settings()
+        Dim f As Form1 = SettingsTab()
         f.txtFrom.Text = "observer@example.org"
         Dim mail As String = Received(f, Sub() Answering(Sub() f.btn_TestEmail.PerformClick()))
         Assert.Contains("Subject: PelmeNo Alert - Test", mail)
@@ -59,7 +53,7 @@ Public Class MailTests
     ''' </summary>
     <Fact>
     Public Sub AlertViaEmailIsSentWhenTheAlertFires()
-        Dim f As Form1 = Settings()
+        Dim f As Form1 = SettingsTab()
         f.txtFrom.Text = "observer@example.org"
         f.chk_alert_email.Checked = True
         Reflect(f, "alerttype", 1)
@@ -71,7 +65,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub TestEmailChecksItsSettings()
-        Dim f As Form1 = Settings()
+        Dim f As Form1 = SettingsTab()
         Answering(Sub() f.btn_TestEmail.PerformClick())
         f.txtFrom.Text = "observer@example.org"
         f.chkAuth.Checked = True
@@ -85,7 +79,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub FromAddressIsCheckedOnLeavingTheBox()
-        Dim f As Form1 = Settings()
+        Dim f As Form1 = SettingsTab()
         f.txtFrom.Text = "observer@"
         Answering(Sub() Reflect(f.txtFrom, "OnLostFocus", EventArgs.Empty))
         Assert.Equal({"Please enter a valid e-mail address"}, Window.Messages)

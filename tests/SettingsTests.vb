@@ -1,18 +1,12 @@
 Public Class SettingsTests
 
-    Private Shared Function Saved() As Form1
-        Dim f As Form1 = Window.Fresh()
-        f.TabControlEX1.SelectedTab = f.TabPageEX4
-        Return f
-    End Function
-
     Private Shared Sub Save(ByVal f As Form1)
         Answering(Sub() f.btnSave.PerformClick())
     End Sub
 
     <Fact>
     Public Sub RainVerificationIsShownAndSaved()
-        Dim f As Form1 = Saved()
+        Dim f As Form1 = SettingsTab()
         Assert.Equal("2", f.txtRainVer.Text)
         f.txtRainVer.Text = "5"
         Save(f)
@@ -26,7 +20,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub CloudDescriptionsAreSavedAndLoaded()
-        Dim f As Form1 = Saved()
+        Dim f As Form1 = SettingsTab()
         f.txtDesc6.Text = "Stars"
         Save(f)
         Assert.Equal("Stars", Stored("Desc6"))
@@ -41,7 +35,7 @@ Public Class SettingsTests
     ''' </summary>
     <Fact>
     Public Sub LocationIsStoredSignedAndLoadedBack()
-        Dim f As Form1 = Saved()
+        Dim f As Form1 = SettingsTab()
         f.txtLatD.Text = "33" : f.txtLatM.Text = "52" : f.txtLatS.Text = "12" : f.cmbNS.SelectedIndex = 1
         f.txtLongD.Text = "151" : f.txtLongM.Text = "12" : f.txtLongS.Text = "36" : f.cmbEW.SelectedIndex = 0
         Save(f)
@@ -57,7 +51,7 @@ Public Class SettingsTests
     <InlineData("txtP3", "cloud")>
     <InlineData("txt_alert_temp", "-141")>
     Public Sub ThresholdAndAlertValuesOutsideTheRangeAreRefused(ByVal box As String, ByVal value As String)
-        Dim f As Form1 = Saved()
+        Dim f As Form1 = SettingsTab()
         Dim t As TextBox = Reflect(f, box)
         t.Text = value
         Answering(Sub() Reflect(t, "OnLostFocus", EventArgs.Empty))
@@ -67,7 +61,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub ThresholdWithinRangeSetsTheGradeLevel()
-        Dim f As Form1 = Saved()
+        Dim f As Form1 = SettingsTab()
         f.txtP5.Text = "17.5"
         Answering(Sub() Reflect(f.txtP5, "OnLostFocus", EventArgs.Empty))
         Assert.Empty(Window.Messages)

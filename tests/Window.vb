@@ -30,6 +30,14 @@ Module Window
     End Function
 
     ''' <summary>
+    ''' A fresh window showing its Settings tab, whose buttons then answer clicks.
+    ''' </summary>
+    Public Function SettingsTab() As Form1
+        SettingsTab = Fresh()
+        SettingsTab.TabControlEX1.SelectedTab = SettingsTab.TabPageEX4
+    End Function
+
+    ''' <summary>
     ''' Runs an action, closing each message box it shows and keeping its text in Messages.
     ''' </summary>
     Public Sub Answering(ByVal action As Action)
