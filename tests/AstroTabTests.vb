@@ -24,4 +24,30 @@ Public Class AstroTabTests
         Dim t As TimeSpan = TimeSpan.FromHours(hoursUT + 1)
         Return t.Hours.ToString("00") & ":" & t.Minutes.ToString("00")
     End Function
+
+    ''' <summary>
+    ''' Update shows the local sidereal time for now (zone 0, longitude 0 here).
+    ''' </summary>
+    <Fact>
+    Public Sub UpdateShowsTheSiderealTimeOfNow()
+        Dim f As Form1 = Window.Fresh()
+        f.TabControlEX1.SelectedTab = f.PicMoon1
+        f.btnUpdate.PerformClick()
+        Dim n As Date = Now
+        Dim expected As Double = sidereal.LocalApparentGreenwichSiderealTime(astro.Julday2(n.Year, n.Month, n.Day + n.TimeOfDay.TotalDays, True), 0)
+        Dim shown As Double = TimeSpan.Parse(f.lblSide.Text).TotalHours
+        Assert.InRange((shown - expected + 36) Mod 24 - 12, -0.002, 0.002)
+    End Sub
+
+    <Fact>
+    Public Sub PlannerSwitchesBetweenTodayAndTomorrow()
+        Dim f As Form1 = Window.Fresh()
+        f.TabControlEX1.SelectedTab = f.PicMoon1
+        Dim today As Image = f.picPlanner.Image
+        f.btnDay.PerformClick()
+        Assert.Equal("<<", f.btnDay.Text)
+        Assert.NotSame(today, f.picPlanner.Image)
+        f.btnDay.PerformClick()
+        Assert.Equal(">>", f.btnDay.Text)
+    End Sub
 End Class

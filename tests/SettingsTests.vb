@@ -79,4 +79,45 @@ Public Class SettingsTests
         f.tsmExit.PerformClick()
         Assert.True(f.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub NightThresholdsAreShownAndSavedApart()
+        Dim f As Form1 = SettingsTab()
+        f.rdoNight.Checked = True
+        f.txtP1.Text = "2"
+        Answering(Sub() f.btnSave.PerformClick())
+        Assert.Equal({"2", "1", "False"}, {Stored("C1N"), Stored("C1D"), Stored("DayNight")})
+        f.rdoDay.Checked = True
+        Assert.Equal("1", f.txtP1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CommaDecimalOptionSwapsTheSeparatorOfStoredValues()
+        Dim f As Form1 = SettingsTab()
+        Store("Latitude", "52.5")
+        f.chkRegion.Checked = True
+        Try
+            Assert.Equal("52,5", Reflect(f, "GetASCOMVal", "Latitude"))
+        Finally
+            f.chkRegion.Checked = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The range slider, saved on mouse-up, keeps half an hour (360 readings) a step on the graphs.
+    ''' </summary>
+    <Fact>
+    Public Sub SkyGraphRangeIsSavedAndTrimsTheGraphs()
+        Dim f As Form1 = Window.Fresh()
+        f.trkRange.Value = 1
+        Reflect(f.trkRange, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal("1", Stored("TrackRange"))
+        Dim sky As ZedGraph.PointPairList = Reflect(f, "pointp")
+        For i As Integer = 1 To 400
+            sky.Add(i, i)
+        Next
+        Reflect(f, "ScrollList")
+        Assert.Equal(359, sky.Count)
+        Assert.Equal(42.0, sky(0).X)
+    End Sub
 End Class
