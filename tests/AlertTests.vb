@@ -3,13 +3,6 @@
 ''' </summary>
 Public Class AlertTests
 
-    Private Shared Function Polling(ByVal sky As Double, ByVal ambient As Double, ByVal rain As Integer) As Form1
-        Readings(sky, ambient, rain)
-        Dim f As Form1 = Window.Fresh()
-        Connect(f)
-        Return f
-    End Function
-
     <Theory>
     <InlineData(1, "Sky Cleared")>
     <InlineData(2, "Sky Clouded")>

@@ -30,6 +30,15 @@ Module SensorLine
     End Function
 
     ''' <summary>
+    ''' A fresh window connected to the sensor stand-in, which reads the given values.
+    ''' </summary>
+    Public Function Polling(ByVal sky As Double, ByVal ambient As Double, ByVal rain As Integer) As Form1
+        Readings(sky, ambient, rain)
+        Polling = Window.Fresh()
+        Connect(Polling)
+    End Function
+
+    ''' <summary>
     ''' Runs the given number of polling ticks.
     ''' </summary>
     Public Sub Tick(ByVal f As Form1, Optional ByVal count As Integer = 1)

@@ -63,9 +63,7 @@ Public Class SensorTests
     ''' </summary>
     <Fact>
     Public Sub PollingShowsTheReadingsAndGradesTheSky()
-        Readings(-18.5, 12.25, 20)
-        Dim f As Form1 = Window.Fresh()
-        Connect(f)
+        Dim f As Form1 = Polling(-18.5, 12.25, 20)
         Tick(f, 10)
         Assert.Equal({"-18.50C", "12.25C", "30.75C", "Clear"}, {f.lblSkySumm.Text, f.lblSummTemp.Text, f.lblClarity.Text, f.lblStat.Text})
         Assert.Equal(Color.Green, f.lblRain1.BackColor)
@@ -81,9 +79,7 @@ Public Class SensorTests
 
     <Fact>
     Public Sub NegativeAmbientAndHighSkyBytesDecode()
-        Readings(-25.3, -3.5, 20)
-        Dim f As Form1 = Window.Fresh()
-        Connect(f)
+        Dim f As Form1 = Polling(-25.3, -3.5, 20)
         Tick(f)
         Assert.Equal({"-25.30C", "-03.50C"}, {f.lblSkySumm.Text, f.lblSummTemp.Text})
     End Sub
@@ -113,9 +109,7 @@ Public Class SensorTests
 
     <Fact>
     Public Sub CalibrationStoresTheAverageRainReadingAsDry()
-        Readings(-18.5, 12.25, 37)
-        Dim f As Form1 = Window.Fresh()
-        Connect(f)
+        Dim f As Form1 = Polling(-18.5, 12.25, 37)
         f.TabControlEX1.SelectedTab = f.Rain
         Dim shown As String = Nothing
         Dim t As New Timer With {.Interval = 200}

@@ -85,17 +85,18 @@ Module Window
     ''' <summary>
     ''' A value of the driver's profile, as the program stored it.
     ''' </summary>
+    Private Const DriverID As String = "ASCOM.PelmeNoDeluxe.SafetyMonitor"
+    Private ReadOnly Profile As New ASCOM.Helper.Profile With {.DeviceTypeV = "SafetyMonitor"}
+
     Public Function Stored(ByVal name As String) As String
-        Dim p As New ASCOM.Helper.Profile With {.DeviceTypeV = "SafetyMonitor"}
-        Return p.GetValue("ASCOM.PelmeNoDeluxe.SafetyMonitor", name)
+        Return Profile.GetValue(DriverID, name)
     End Function
 
     ''' <summary>
     ''' Writes a value of the driver's profile, as the Settings tab does.
     ''' </summary>
     Public Sub Store(ByVal name As String, ByVal value As String)
-        Dim p As New ASCOM.Helper.Profile With {.DeviceTypeV = "SafetyMonitor"}
-        p.WriteValue("ASCOM.PelmeNoDeluxe.SafetyMonitor", name, value)
+        Profile.WriteValue(DriverID, name, value)
     End Sub
 
     ''' <summary>
