@@ -233,13 +233,15 @@ Partial Public Class Form1
         End If
         Dim th2 As Integer
         skyaverageval = 0
+        ' Slots filled so far: skycounter while the window fills, then ten.
+        Dim skyfilled As Integer = IIf(firsthit, skycounter, 10)
 
-        For th2 = 0 To skycounter
+        For th2 = 0 To skyfilled - 1
             skyaverageval = skyaverageval + skyaverage(th2)
         Next
 
         ' Divides by the slots summed. With a full window that is ten, e.g. a sum of 250 gives 25.
-        skyaverageval = skyaverageval / (skycounter + 1)
+        skyaverageval = skyaverageval / skyfilled
 
         pointp.Add(dateholder, tempval2)
         pointp_amp.Add(dateholder, ampval)

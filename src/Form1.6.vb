@@ -209,8 +209,9 @@ Partial Public Class Form1
         If Not IsNumeric(Me.txtP1.Text) And Me.txtP1.Text <> vbNullString Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP1.Focus() : txtP1.SelectAll() : Return
         End If
-        ' An empty field returns here without changing L1, so the previous value stays.
-        If Me.txtP1.Text = vbNullString Then Return
+        ' An empty field gets back the saved value of its set and returns without changing L1,
+        ' so the previous value stays, also through Save.
+        If Me.txtP1.Text = vbNullString Then txtP1.Text = GetASCOMVal(IIf(rdoDay.Checked, "C1D", "C1N")) : Return
         Dim num As Single : num = CType(Me.txtP1.Text, Single)
         If num < -140 Or num > 140 Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP1.Focus() : txtP1.SelectAll() : Return
@@ -224,7 +225,7 @@ Partial Public Class Form1
         If Not IsNumeric(Me.txtP2.Text) And Me.txtP2.Text <> vbNullString Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP2.Focus() : txtP2.SelectAll() : Return
         End If
-        If Me.txtP2.Text = vbNullString Then Return
+        If Me.txtP2.Text = vbNullString Then txtP2.Text = GetASCOMVal(IIf(rdoDay.Checked, "C2D", "C2N")) : Return
         Dim num As Single : num = CType(Me.txtP2.Text, Single)
         If num < -140 Or num > 140 Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP2.Focus() : txtP2.SelectAll() : Return
@@ -238,7 +239,7 @@ Partial Public Class Form1
         If Not IsNumeric(Me.txtP3.Text) And Me.txtP3.Text <> vbNullString Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP3.Focus() : txtP3.SelectAll() : Return
         End If
-        If Me.txtP3.Text = vbNullString Then Return
+        If Me.txtP3.Text = vbNullString Then txtP3.Text = GetASCOMVal(IIf(rdoDay.Checked, "C3D", "C3N")) : Return
         Dim num As Single : num = CType(Me.txtP3.Text, Single)
         If num < -140 Or num > 140 Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP3.Focus() : txtP3.SelectAll() : Return
@@ -250,7 +251,7 @@ Partial Public Class Form1
         If Not IsNumeric(Me.txtP4.Text) And Me.txtP4.Text <> vbNullString Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP4.Focus() : txtP4.SelectAll() : Return
         End If
-        If Me.txtP4.Text = vbNullString Then Return
+        If Me.txtP4.Text = vbNullString Then txtP4.Text = GetASCOMVal(IIf(rdoDay.Checked, "C4D", "C4N")) : Return
         Dim num As Single : num = CType(Me.txtP4.Text, Single)
         If num < -140 Or num > 140 Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP4.Focus() : txtP4.SelectAll() : Return
@@ -262,7 +263,7 @@ Partial Public Class Form1
         If Not IsNumeric(Me.txtP5.Text) And Me.txtP5.Text <> vbNullString Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP5.Focus() : txtP5.SelectAll() : Return
         End If
-        If Me.txtP5.Text = vbNullString Then Return
+        If Me.txtP5.Text = vbNullString Then txtP5.Text = GetASCOMVal(IIf(rdoDay.Checked, "C5D", "C5N")) : Return
         Dim num As Single : num = CType(Me.txtP5.Text, Single)
         If num < -140 Or num > 140 Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP5.Focus() : txtP5.SelectAll() : Return
@@ -274,7 +275,7 @@ Partial Public Class Form1
         If Not IsNumeric(Me.txtP6.Text) And Me.txtP6.Text <> vbNullString Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP6.Focus() : txtP6.SelectAll() : Return
         End If
-        If Me.txtP6.Text = vbNullString Then Return
+        If Me.txtP6.Text = vbNullString Then txtP6.Text = GetASCOMVal(IIf(rdoDay.Checked, "C6D", "C6N")) : Return
         Dim num As Single : num = CType(Me.txtP6.Text, Single)
         If num < -140 Or num > 140 Then : MsgBox("Enter a value between -140 and +140 (decimals allowed)", , msgboxstr)
             txtP6.Focus() : txtP6.SelectAll() : Return

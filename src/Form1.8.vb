@@ -329,8 +329,7 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Inverse of Dbl2LatLong. For example, 51°30'45" gives 51 + 30/60 + 45/3600 = 51.5125. Because
-    ''' seconds are truncated on the way in, a round trip can lose up to one second.
+    ''' Inverse of Dbl2LatLong. For example, 51°30'45" gives 51 + 30/60 + 45/3600 = 51.5125.
     ''' </summary>
     Private Function LatLong2Dbl(dms As objects.CAADMS) As Double
 
@@ -356,19 +355,17 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Splits a non-negative decimal angle into whole degrees, minutes and seconds, with seconds
-    ''' truncated. For example, 51.5125 gives D=51, remainder 0.5125; M=Int(30.75)=30, remainder
-    ''' 0.0125; S=Int(45)=45. Int floors, so a negative input would not split correctly, which is
-    ''' why callers pass Math.Abs of the value.
+    ''' Splits a non-negative decimal angle into whole degrees, minutes and seconds, rounded to the
+    ''' nearest second. For example, 51.5125 is 185445 seconds: D=51, M=30, S=45. A negative input
+    ''' would not split correctly, which is why callers pass Math.Abs of the value.
     ''' </summary>
     Private Function Dbl2LatLong(decimus As Double) As objects.CAADMS
         Dim dms As New objects.CAADMS
 
-        dms.D = Int(decimus)
-        decimus = decimus - dms.D
-        dms.M = Int(decimus * 60)
-        decimus = decimus - (dms.M / 60)
-        dms.S = Int(decimus * 3600)
+        Dim seconds As Long = Math.Round(decimus * 3600)
+        dms.D = seconds \ 3600
+        dms.M = (seconds \ 60) Mod 60
+        dms.S = seconds Mod 60
 
         Return dms
     End Function
@@ -442,7 +439,8 @@ Partial Public Class Form1
     ''' checks override earlier ones, and equal elongation leaves Waxing unchanged.
     ''' </summary>
     Private Function MoonPhase() As MoonIlluminatedFraction.MoonIllumFrac
-        Dim MoonDate As Date = Now
+        ' The local clock less the zone and DST offset of the Settings tab, as Update converts it.
+        Dim MoonDate As Date = Now.AddHours(-GetUTOffset())
 
         Dim MoonYear As Integer
         Dim MoonMonth As Integer

@@ -576,7 +576,7 @@ Partial Class Form1
         Me.Label56.Name = "Label56"
         Me.Label56.Size = New System.Drawing.Size(22, 13)
         Me.Label56.TabIndex = 136
-        Me.Label56.Text = "3.5"
+        Me.Label56.Text = "8.5"
         '
         'Label61
         '
@@ -596,7 +596,7 @@ Partial Class Form1
         Me.Label62.Name = "Label62"
         Me.Label62.Size = New System.Drawing.Size(22, 13)
         Me.Label62.TabIndex = 134
-        Me.Label62.Text = "2.5"
+        Me.Label62.Text = "7.5"
         '
         'Label63
         '
@@ -616,7 +616,7 @@ Partial Class Form1
         Me.Label64.Name = "Label64"
         Me.Label64.Size = New System.Drawing.Size(22, 13)
         Me.Label64.TabIndex = 132
-        Me.Label64.Text = "1.5"
+        Me.Label64.Text = "6.5"
         '
         'Label65
         '

@@ -39,6 +39,19 @@ Public Class AstroTabTests
         Assert.InRange((shown - expected + 36) Mod 24 - 12, -0.002, 0.002)
     End Sub
 
+    ''' <summary>
+    ''' The moon's illuminated fraction is that of the local clock less the zone and DST offset.
+    ''' </summary>
+    <Fact>
+    Public Sub MoonPhaseIsForUniversalTime()
+        Dim f As Form1 = Window.Fresh()
+        f.numTimeZone.Value = 10 : f.chkDST.Checked = True
+        Dim ut As Date = Now.AddHours(-11)
+        Dim expected As Double = MoonIlluminatedFraction.GetMoonIllumination(astro.Julday2(ut.Year, ut.Month, ut.Day + ut.TimeOfDay.TotalDays, True)).illuminated_fraction
+        Dim shown As MoonIlluminatedFraction.MoonIllumFrac = Reflect(f, "MoonPhase")
+        Assert.InRange(shown.illuminated_fraction - expected, -0.0001, 0.0001)
+    End Sub
+
     <Fact>
     Public Sub PlannerSwitchesBetweenTodayAndTomorrow()
         Dim f As Form1 = Window.Fresh()

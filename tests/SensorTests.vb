@@ -77,6 +77,19 @@ Public Class SensorTests
         Assert.Empty(Window.Messages)
     End Sub
 
+    ''' <summary>
+    ''' While the ten-reading window fills, the clarity is the average of the readings so far.
+    ''' </summary>
+    <Fact>
+    Public Sub ClarityAveragesTheReadingsTakenSoFar()
+        Dim f As Form1 = Polling(-18.5, 12.25, 20)
+        Tick(f)
+        Assert.Equal({"30.75C", "Clear"}, {f.lblClarity.Text, f.lblStat.Text})
+        Readings(-8.5, 12.25, 20)
+        Tick(f)
+        Assert.Equal("25.75C", f.lblClarity.Text)
+    End Sub
+
     <Fact>
     Public Sub NegativeAmbientAndHighSkyBytesDecode()
         Dim f As Form1 = Polling(-25.3, -3.5, 20)

@@ -43,7 +43,7 @@ Public Class SettingsTests
         Assert.Equal(-151.21, CDbl(Stored("Longitude")), 9)
         f.cmbNS.SelectedIndex = 0 : f.cmbEW.SelectedIndex = 1 : f.txtLongD.Text = ""
         Reflect(f, "LoadSettings")
-        Assert.Equal({"33", "52", "S", "151", "12", "E"}, {f.txtLatD.Text, f.txtLatM.Text, f.cmbNS.Text, f.txtLongD.Text, f.txtLongM.Text, f.cmbEW.Text})
+        Assert.Equal({"33", "52", "12", "S", "151", "12", "36", "E"}, {f.txtLatD.Text, f.txtLatM.Text, f.txtLatS.Text, f.cmbNS.Text, f.txtLongD.Text, f.txtLongM.Text, f.txtLongS.Text, f.cmbEW.Text})
     End Sub
 
     <Theory>
@@ -66,6 +66,31 @@ Public Class SettingsTests
         Answering(Sub() Reflect(f.txtP5, "OnLostFocus", EventArgs.Empty))
         Assert.Empty(Window.Messages)
         Assert.Equal(18.0F, Reflect(f, "L5"))
+    End Sub
+
+    ''' <summary>
+    ''' An emptied threshold box gets back the saved value of its set, so Save never stores it empty.
+    ''' </summary>
+    <Fact>
+    Public Sub EmptiedThresholdKeepsTheSavedValue()
+        Dim f As Form1 = SettingsTab()
+        f.rdoNight.Checked = True
+        Dim night As String = f.txtP3.Text
+        f.txtP3.Text = ""
+        Answering(Sub() Reflect(f.txtP3, "OnLostFocus", EventArgs.Empty))
+        Save(f)
+        Assert.Equal({night, night}, {f.txtP3.Text, Stored("C3N")})
+        Assert.Empty(Window.Messages)
+    End Sub
+
+    ''' <summary>
+    ''' The scale under the Sky Graph Range slider reads the hours of its positions, 0.5 to 10.
+    ''' </summary>
+    <Fact>
+    Public Sub SkyGraphRangeScaleReadsTheSliderPositions()
+        Dim f As Form1 = Window.Fresh()
+        Dim scale = f.GroupBox12.Controls.OfType(Of Label)().Where(Function(l) l.Text <> "hrs").OrderBy(Function(l) l.Left)
+        Assert.Equal(Enumerable.Range(f.trkRange.Minimum, f.trkRange.Maximum).Select(Function(v) (v / 2).ToString("0.0", Globalization.CultureInfo.InvariantCulture)), scale.Select(Function(l) l.Text))
     End Sub
 
     <Fact>
