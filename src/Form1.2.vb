@@ -48,6 +48,8 @@ Partial Public Class Form1
 
 
     Public relaystate As Boolean = False
+    ' Set while the relay is on because the safety monitor found the state unsafe.
+    Dim smrelay As Boolean = False
     Dim firsthit As Boolean = True
 
     Dim a As New astro

@@ -377,16 +377,18 @@ Partial Public Class Form1
             s = False
         End If
 
-        ' This tick only ever switches the relay on. IsSafe is written to the profile whether or
-        ' not the monitor is enabled.
+        ' The relay is switched on while unsafe and, once safe, off again if it was switched on
+        ' for that. IsSafe is written to the profile whether or not the monitor is enabled.
         If chkSMEnable.Checked Then
             If s Then
                 lblSMState.Text = "Safe"
+                If smrelay Then togglerelay(False) : smrelay = relaystate
             Else
                 lblSMState.Text = "UnSafe"
 
                 If chkSMRelay.Checked Then
                     relaystate = True
+                    smrelay = True
                     togglerelay(True)
                 End If
             End If
@@ -432,7 +434,7 @@ Partial Public Class Form1
             ' A write resets the counter to 1, so with a skip of 3 every third tick is logged.
             ' Columns are time, sky, ambient, difference, rain grade and z. z is the unfiltered
             ' current value, not the graphed lastz.
-            If logmax = logcounter Or logmax = 0 Or txtLogSkip.Text = vbNullString Then
+            If logcounter >= logmax Or logmax = 0 Or txtLogSkip.Text = vbNullString Then
                 Try
                     Dim writer1 As StreamWriter
                     writer1 = New StreamWriter(strOut, True)

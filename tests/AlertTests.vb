@@ -184,11 +184,16 @@ Public Class AlertTests
         Assert.Equal("UnSafe", f.lblSMState.Text)
         Assert.True(f.relaystate)
         Assert.Contains("ROK relay on", SensorLog().Substring(logged))
+        Store("C4D", "12") : Store("C5D", "20") : Store("C6D", "22")
+        Tick(f)
+        Assert.Equal({"True", "Safe"}, {Stored("IsSafe"), f.lblSMState.Text})
+        Assert.False(f.relaystate)
+        Assert.EndsWith("rOK relay off" & vbLf, SensorLog())
     End Sub
 
     ''' <summary>
     ''' Logging every 2nd reading writes on the 3rd and 5th tick: time, sky, ambient, difference,
-    ''' rain grade and wetness.
+    ''' rain grade and wetness. Lowered from every 3rd after two ticks, it writes at the next.
     ''' </summary>
     <Fact>
     Public Sub LogWritesEveryNthReadingToTheChosenFolder()
@@ -202,5 +207,10 @@ Public Class AlertTests
         Dim lines() As String = File.ReadAllLines(Path.Combine(folder, "weatherdata.log"))
         Assert.Equal(2, lines.Length)
         Assert.Matches("^\d\d/\d\d/\d{4} \d\d:\d\d:\d\d, -18\.50, 12\.25, 30\.75, 1, 001$", lines(1))
+        f.txtLogSkip.Text = "3"
+        Tick(f, 2)
+        f.txtLogSkip.Text = "2"
+        Tick(f)
+        Assert.Equal(3, File.ReadAllLines(Path.Combine(folder, "weatherdata.log")).Length)
     End Sub
 End Class
