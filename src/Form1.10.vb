@@ -107,11 +107,11 @@ Partial Public Class Form1
 
         ' Get current time and convert to universal
         Dim time_now As Date
-        Dim time_zone As System.Int32
+        Dim time_zone As Double
         time_now = Now()
         ' The spinner offset is negated so that adding it turns local time into UT. For zone +2,
         ' 14:00 local becomes 12:00 UT, or 11:00 with DST checked.
-        time_zone = CType(numTimeZone.Value * -1, Int32)
+        time_zone = CType(numTimeZone.Value * -1, Double)
         ' The local time is captured before the DST and zone shifts change time_now.
         localtime = Format(time_now.Hour, "00") + ":" + Format(time_now.Minute, "00") + ":" + Format(time_now.Second, "00")
         If chkDST.Checked = True Then
@@ -173,15 +173,18 @@ Partial Public Class Form1
 
 
 
-        If suna.Y >= -6 Then
+        If suna.Y >= 0 Then
             lblSunState.Text = "(Daytime)"
         End If
 
-        If suna.Y >= -12 And suna.Y < -6 Then
+        If suna.Y >= -6 And suna.Y < 0 Then
             lblSunState.Text = "(Civil Twilight)"
         End If
-        If suna.Y >= -18 And suna.Y < -12 Then
+        If suna.Y >= -12 And suna.Y < -6 Then
             lblSunState.Text = "(Nautical Twilight)"
+        End If
+        If suna.Y >= -18 And suna.Y < -12 Then
+            lblSunState.Text = "(Astronomical Twilight)"
         End If
 
         If suna.Y < -18 Then
@@ -195,11 +198,11 @@ Partial Public Class Form1
         lblMoonPhase.Text = Int(moonp.illuminated_fraction * 100) & "%"
 
         Dim refa As Double
-        ' Refraction is computed for 1013 hPa and 10 °C. It raises the altitude above the horizon
-        ' and lowers it below.
+        ' Refraction is computed for 1013 hPa and 10 °C. It raises the altitude, above the horizon
+        ' and below.
         refa = Refraction.RefractionFromTrue(moona.Y, 1013, 10)
         If moona.Y < 0 Then
-            moona.Y -= refa
+            moona.Y += refa
         Else
             moona.Y += refa
         End If
@@ -271,8 +274,8 @@ Partial Public Class Form1
                     pic = pic + "_R1_S0.bmp"
                 Else
                     ' When amb is 2 or less, rain levels 2 to 4 replace the whole name with one
-                    ' fixed name.
-                    pic = "C5_F0_R0_S1.bmp"
+                    ' fixed name in the same folder.
+                    pic = "graphics\C5_F0_R0_S1.bmp"
                 End If
 
             Case 3
@@ -280,14 +283,14 @@ Partial Public Class Form1
                 If amb > 2 Then
                     pic = pic + "_R2_S0.bmp"
                 Else
-                    pic = "C5_F0_R0_S1.bmp"
+                    pic = "graphics\C5_F0_R0_S1.bmp"
                 End If
             Case 4
                 'Heavy rain
                 If amb > 2 Then
                     pic = pic + "_R3_S0.bmp"
                 Else
-                    pic = "C5_F0_R0_S1.bmp"
+                    pic = "graphics\C5_F0_R0_S1.bmp"
                 End If
             Case Else
                 'Its dry
@@ -463,15 +466,17 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The checks run in order so a carry can cascade. For example, 23:59 with 60 seconds pushes
-    ''' the minute to 60, the hour to 24, and then wraps the hour to 0.
+    ''' The checks run in order so a carry can cascade. For example, 23:59 with 60 seconds carries
+    ''' to 23:60:00, then to 24:00:00, and then wraps the hour to 0.
     ''' </summary>
     Private Function CheckValidTime(ByVal chkTime As objects.CAADMS) As objects.CAADMS
 
         If chkTime.S >= 60 Then
+            chkTime.S -= 60
             chkTime.M += 1
         End If
         If chkTime.M >= 60 Then
+            chkTime.M -= 60
             chkTime.D = chkTime.D + 1
         End If
         If chkTime.D >= 24 Then

@@ -397,10 +397,11 @@ Partial Public Class Form1
         End If
         ascomProfile.WriteValue(s_csDriverID, "IsSafe", s.ToString)
 
-        ' If the picture cannot be loaded, the previous image stays.
+        ' If the picture cannot be loaded, the previous image stays. A replaced one is disposed.
         Try
-
+            Dim oldpic As Image = Pic1.Image
             Pic1.Image = System.Drawing.Image.FromFile(picpath)
+            If oldpic IsNot Nothing Then oldpic.Dispose()
 
         Catch ex As Exception
 

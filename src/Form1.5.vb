@@ -355,8 +355,9 @@ Partial Public Class Form1
         myPane.Legend.IsVisible = False
 
         ' The clarity limit line is drawn at whatever L5 holds now, so L5 must be set before this
-        ' point. Its ends are fixed to the X scale as it is at load time.
-        Dim myline As New ZedGraph.LineObj(Color.Green, myPane.XAxis.Scale.Min, L5, myPane.XAxis.Scale.Max, L5)
+        ' point. Its ends are the chart's left and right edges, whatever time the X scale shows.
+        Dim myline As New ZedGraph.LineObj(Color.Green, 0, L5, 1, L5)
+        myline.Location.CoordinateFrame = ZedGraph.CoordType.XChartFractionYScale
         myPane.GraphObjList.Add(myline)
         myPane = Nothing
 

@@ -33,53 +33,54 @@ Partial Public Class Form1
             Return
         End If
 
-        Dim FromAddress As New System.Net.Mail.MailAddress(txtFrom.Text, "PelmeNo Alert")
-        ' The test message is addressed to the From address itself, so no separate recipient field
-        ' is needed.
-        Dim [To] As New System.Net.Mail.MailAddress(txtFrom.Text, "PelmeNo Alert")
-        Email = New System.Net.Mail.MailMessage(FromAddress, [To])
-        Email.Body = "PelmeNo has signalled the following Conditions:" & vbNewLine & "Test E-mail"
-        Email.Subject = "PelmeNo Alert - Test"
-        Email.IsBodyHtml = True
+        ' The Try covers the address and port conversions too, so a malformed From or Port shows its
+        ' message and restores the button.
+        Try
+            Dim FromAddress As New System.Net.Mail.MailAddress(txtFrom.Text, "PelmeNo Alert")
+            ' The test message is addressed to the From address itself, so no separate recipient
+            ' field is needed.
+            Dim [To] As New System.Net.Mail.MailAddress(txtFrom.Text, "PelmeNo Alert")
+            Email = New System.Net.Mail.MailMessage(FromAddress, [To])
+            Email.Body = "PelmeNo has signalled the following Conditions:" & vbNewLine & "Test E-mail"
+            Email.Subject = "PelmeNo Alert - Test"
+            Email.IsBodyHtml = False
 
-        Dim smtp As New System.Net.Mail.SmtpClient
+            Dim smtp As New System.Net.Mail.SmtpClient
 
-        'Check if server requires authentication
-        If chkAuth.Checked = True Then
-            'Check if both username and password are entered
-            If txtAuthUser.Text = vbNullString Or txtAuthPass.Text = vbNullString Then
-                MessageBox.Show("Please enter a username and password for this SMTP server", msgboxstr, MessageBoxButtons.OK)
+            'Check if server requires authentication
+            If chkAuth.Checked = True Then
+                'Check if both username and password are entered
+                If txtAuthUser.Text = vbNullString Or txtAuthPass.Text = vbNullString Then
+                    MessageBox.Show("Please enter a username and password for this SMTP server", msgboxstr, MessageBoxButtons.OK)
+                    btn_TestEmail.Text = "Test E-Mail" : btn_TestEmail.Enabled = True
+                    Return
+                Else
+                    smtp.Credentials = New System.Net.NetworkCredential(txtAuthUser.Text, txtAuthPass.Text)
+                End If
+            End If
+
+            'Set SMTP server and port
+            If txtSMTP.Text <> vbNullString Then
+                smtp.Host = txtSMTP.Text
+            Else
+                MessageBox.Show("Please enter a valid SMTP server", msgboxstr, MessageBoxButtons.OK)
                 btn_TestEmail.Text = "Test E-Mail" : btn_TestEmail.Enabled = True
                 Return
-            Else
-                smtp.Credentials = New System.Net.NetworkCredential(txtAuthUser.Text, txtAuthPass.Text)
             End If
-        End If
 
-        'Set SMTP server and port
-        If txtSMTP.Text <> vbNullString Then
-            smtp.Host = txtSMTP.Text
-        Else
-            MessageBox.Show("Please enter a valid SMTP server", msgboxstr, MessageBoxButtons.OK)
-            btn_TestEmail.Text = "Test E-Mail" : btn_TestEmail.Enabled = True
-            Return
-        End If
+            ' An empty port field falls back to 25.
+            If txtPort.Text <> vbNullString Then
+                smtp.Port = txtPort.Text
+            Else : smtp.Port = 25
+            End If
 
-        ' An empty port field falls back to 25.
-        If txtPort.Text <> vbNullString Then
-            smtp.Port = txtPort.Text
-        Else : smtp.Port = 25
-        End If
+            'Check if SSL is enabled
+            If chkSSL.Checked = True Then
+                smtp.EnableSsl = True
+            Else
+                smtp.EnableSsl = False
+            End If
 
-        'Check if SSL is enabled
-        If chkSSL.Checked = True Then
-            smtp.EnableSsl = True
-        Else
-            smtp.EnableSsl = False
-        End If
-
-
-        Try
             smtp.Send(Email)
             btn_TestEmail.Text = "Test E-Mail"
             btn_TestEmail.Enabled = True
@@ -101,48 +102,47 @@ Partial Public Class Form1
             Return
         End If
 
-        Dim Sender As New System.Net.Mail.MailAddress(txtFrom.Text, "PelmeNo Alert")
-        Dim [To] As New System.Net.Mail.MailAddress(txtFrom.Text, "PelmeNo Alert")
-        Dim Email As New System.Net.Mail.MailMessage(Sender, [To])
-        Dim SmtpMail As New System.Net.Mail.SmtpClient
-
-        Email.Body = "PelmeNo has signalled the following Conditions:" & vbNewLine & message 'Message to be sent
-        Email.Subject = "PelmeNo Alert - Test" 'Subject
-        Email.IsBodyHtml = True
-
-        'Check if server requires authentication
-        If chkAuth.Checked = True Then
-            'Check if both username and password are entered
-            If txtAuthUser.Text = vbNullString Or txtAuthPass.Text = vbNullString Then
-                MessageBox.Show("Please enter a username and password for this SMTP server", msgboxstr, MessageBoxButtons.OK)
-                Return
-            Else
-                SmtpMail.Credentials = New System.Net.NetworkCredential(txtAuthUser.Text, txtAuthPass.Text)
-            End If
-        End If
-
-        'Set SMTP server and port
-        If txtSMTP.Text <> vbNullString Then
-            SmtpMail.Host = txtSMTP.Text
-        Else
-            MessageBox.Show("Please enter a valid SMTP server", msgboxstr, MessageBoxButtons.OK)
-            Return
-        End If
-
-        If txtPort.Text <> vbNullString Then
-            SmtpMail.Port = txtPort.Text
-        Else : SmtpMail.Port = 25
-        End If
-
-        'Check if SSL is enabled
-        If chkSSL.Checked = True Then
-            SmtpMail.EnableSsl = True
-        Else
-            SmtpMail.EnableSsl = False
-        End If
-
-
         Try
+            Dim Sender As New System.Net.Mail.MailAddress(txtFrom.Text, "PelmeNo Alert")
+            Dim [To] As New System.Net.Mail.MailAddress(txtFrom.Text, "PelmeNo Alert")
+            Dim Email As New System.Net.Mail.MailMessage(Sender, [To])
+            Dim SmtpMail As New System.Net.Mail.SmtpClient
+
+            Email.Body = "PelmeNo has signalled the following Conditions:" & vbNewLine & message 'Message to be sent
+            Email.Subject = "PelmeNo Alert" 'Subject
+            Email.IsBodyHtml = False
+
+            'Check if server requires authentication
+            If chkAuth.Checked = True Then
+                'Check if both username and password are entered
+                If txtAuthUser.Text = vbNullString Or txtAuthPass.Text = vbNullString Then
+                    MessageBox.Show("Please enter a username and password for this SMTP server", msgboxstr, MessageBoxButtons.OK)
+                    Return
+                Else
+                    SmtpMail.Credentials = New System.Net.NetworkCredential(txtAuthUser.Text, txtAuthPass.Text)
+                End If
+            End If
+
+            'Set SMTP server and port
+            If txtSMTP.Text <> vbNullString Then
+                SmtpMail.Host = txtSMTP.Text
+            Else
+                MessageBox.Show("Please enter a valid SMTP server", msgboxstr, MessageBoxButtons.OK)
+                Return
+            End If
+
+            If txtPort.Text <> vbNullString Then
+                SmtpMail.Port = txtPort.Text
+            Else : SmtpMail.Port = 25
+            End If
+
+            'Check if SSL is enabled
+            If chkSSL.Checked = True Then
+                SmtpMail.EnableSsl = True
+            Else
+                SmtpMail.EnableSsl = False
+            End If
+
             SmtpMail.Send(Email)
             Application.DoEvents()
         Catch ex As Exception
@@ -303,7 +303,7 @@ Partial Public Class Form1
         Dim intYear, intMonth, intDate As Integer
         Dim dblFracDay As Double
         Dim SideL As objects.CAADMS
-        Dim intTimeZone As Integer
+        Dim intTimeZone As Double
         ' Now() is local clock time. Removing the DST hour and adding the negated zone offset
         ' below turns it into UTC. For zone +2 with DST checked, 14:00 becomes 13:00 and then
         ' 11:00.
@@ -327,6 +327,7 @@ Partial Public Class Form1
         intMonth = dtUTCDate.Month
         intDate = dtUTCDate.Day
         dblFracDay = ((intHour + intMinute / 60.0#) + (intSecond / 3600.0#)) / 24.0#
+        DD = astro.Julday2(intYear, intMonth, intDate + dblFracDay, True)
 
         LM_L = GetASCOMVal("Longitude")
 
@@ -350,16 +351,19 @@ Partial Public Class Form1
         Dim sunPos As objects.CAA2DCoordinate = Sun.GetSunAltAz(DD, MST, [Long], Lat)
         ' "###.0" drops the leading zero, so 0.4 shows as ".4" and -0.4 as "-.4".
         lblSunAlt.Text = Format(sunPos.Y, "###.0") & "°"
-        ' The four ranges do not overlap and cover every altitude, so exactly one label is set per
-        ' tick. An altitude of -15 shows "(Nautical Twilight)".
-        If sunPos.Y >= -6 Then
+        ' The five ranges do not overlap and cover every altitude, so exactly one label is set per
+        ' tick. An altitude of -15 shows "(Astronomical Twilight)".
+        If sunPos.Y >= 0 Then
             lblSunState.Text = "(Daytime)"
         End If
-        If sunPos.Y >= -12 And sunPos.Y < -6 Then
+        If sunPos.Y >= -6 And sunPos.Y < 0 Then
             lblSunState.Text = "(Civil Twilight)"
         End If
-        If sunPos.Y >= -18 And sunPos.Y < -12 Then
+        If sunPos.Y >= -12 And sunPos.Y < -6 Then
             lblSunState.Text = "(Nautical Twilight)"
+        End If
+        If sunPos.Y >= -18 And sunPos.Y < -12 Then
+            lblSunState.Text = "(Astronomical Twilight)"
         End If
         If sunPos.Y < -18 Then
             lblSunState.Text = "(No Twilight)"
@@ -375,7 +379,7 @@ Partial Public Class Form1
         saemoon_refraction = Refraction.RefractionFromTrue(moonPos.Y, 1013, 10)
 
         If moonPos.Y < 0 Then
-            moonPos.Y -= saemoon_refraction
+            moonPos.Y += saemoon_refraction
         Else
             moonPos.Y += saemoon_refraction
         End If

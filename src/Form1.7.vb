@@ -423,6 +423,7 @@ Partial Public Class Form1
                 tmpSunRise2 = New DateTime(DateAndTime.Now.Year, DateAndTime.Now.Month, DateAndTime.Now.Day, Rise2.D, Rise2.M, Floor(Rise2.S))
             Catch ex As Exception
                 MsgBox(Rise2.D.ToString & " " & Rise2.M.ToString & " " & Rise2.S.ToString)
+                DoRise2 = False
             End Try
         Else
             DoRise2 = False

@@ -405,11 +405,11 @@ Partial Public Class Form1
     ''' </summary>
     Private Function AddUTOffset(ut As objects.CAADMS) As objects.CAADMS
         Dim Offset As Single = GetUTOffset()
-        ' Int floors, so Dec is always in the range 0 to just under 1.
-        Dim Whole As Integer = Int(Offset)
+        ' Fix truncates toward zero, so Dec has the sign of the offset: -5.5 gives -5 and -0.5.
+        Dim Whole As Integer = Fix(Offset)
         Dim Dec As Single = Offset - Whole
         ut.D = ut.D + Whole
-        If Whole >= 0 Then
+        If Offset >= 0 Then
             ' For example, an offset of 5.5 gives Whole=5 and Dec=0.5. With M=45 this gives 75, so
             ' M becomes 15 and D gains one more hour.
             ut.M = ut.M + (60 * Dec)
@@ -418,7 +418,7 @@ Partial Public Class Form1
                 ut.D = ut.D + 1
             End If
         Else
-            ut.M = ut.M - (60 * Dec)
+            ut.M = ut.M + (60 * Dec)
             If ut.M < 0 Then
                 ut.M = ut.M + 60
                 ut.D = ut.D - 1

@@ -24,7 +24,7 @@ Partial Public Class Form1
         Dim Sbrush As New SolidBrush(Color.WhiteSmoke)
         Dim BarColor As New SolidBrush(Color.Maroon)
         ' A new bitmap sized to picPlanner is built on every call and replaces the shown image at
-        ' the end.
+        ' the end, which is then disposed with the drawing surface.
         pic = New Bitmap(picPlanner.Width, picPlanner.Height)
         g = Graphics.FromImage(pic)
 
@@ -230,7 +230,10 @@ Partial Public Class Form1
         Catch ex As Exception
         End Try
 
+        g.Dispose()
+        Dim oldpic As Image = picPlanner.Image
         picPlanner.Image = pic
+        If oldpic IsNot Nothing Then oldpic.Dispose()
     End Sub
 
     Private Sub btnDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDay.Click

@@ -268,7 +268,7 @@ Partial Public Class frmSim
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Dispose()
+        Me.Close()
 
         Sound.Stop()
     End Sub

@@ -21,6 +21,11 @@ Public Class AlertTests
         Assert.NotEqual(first, alert.BackColor)
         alert.Close()
         Assert.False(f.rainalarmed)
+        f.rainalarmed = True
+        alert = New frmSim With {.alerttype = type}
+        alert.Show()
+        alert.Button1.PerformClick()
+        Assert.False(f.rainalarmed)
     End Sub
 
     <Fact>
@@ -185,10 +190,11 @@ Public Class AlertTests
         Assert.True(f.relaystate)
         Assert.Contains("ROK relay on", SensorLog().Substring(logged))
         Store("C4D", "12") : Store("C5D", "20") : Store("C6D", "22")
+        logged = SensorLog().Length
         Tick(f)
         Assert.Equal({"True", "Safe"}, {Stored("IsSafe"), f.lblSMState.Text})
         Assert.False(f.relaystate)
-        Assert.EndsWith("rOK relay off" & vbLf, SensorLog())
+        Assert.Contains("rOK relay off", SensorLog().Substring(logged))
     End Sub
 
     ''' <summary>

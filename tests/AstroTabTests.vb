@@ -18,25 +18,43 @@ Public Class AstroTabTests
         Assert.Equal(Local(rts.dTransit), f.lblST2.Text)
         Assert.Equal(Local(rts.dSet), f.lblSS2.Text)
         Assert.Empty(Window.Messages)
+
+        ' A zone of -5.5 puts the transit (about 11:10 UT) five and a half hours earlier.
+        f.numTimeZone.Value = -5.5D
+        Answering(Sub() f.btnSave.PerformClick())
+        Assert.Equal(Local(rts.dTransit, -5.5), f.lblST2.Text)
+
+        ' On the equator at 157°30' W, sunrise is near 16:30 UT, hour 24 at zone +8: no time shows.
+        f.txtLatD.Text = "0" : f.txtLatM.Text = "0" : f.txtLongD.Text = "157" : f.txtLongM.Text = "30" : f.cmbEW.SelectedIndex = 1
+        f.numTimeZone.Value = 8
+        Answering(Sub() f.btnSave.PerformClick())
+        Assert.Equal("--:--", f.lblSR2.Text)
+        Assert.Empty(Window.Messages)
     End Sub
 
-    Private Function Local(ByVal hoursUT As Double) As String
-        Dim t As TimeSpan = TimeSpan.FromHours(hoursUT + 1)
+    Private Function Local(ByVal hoursUT As Double, Optional ByVal zone As Double = 1) As String
+        Dim t As TimeSpan = TimeSpan.FromHours(hoursUT + zone)
         Return t.Hours.ToString("00") & ":" & t.Minutes.ToString("00")
     End Function
 
     ''' <summary>
-    ''' Update shows the local sidereal time for now (zone 0, longitude 0 here).
+    ''' Update, and Timer2's tick alike, show the local sidereal time for now (longitude 0 here),
+    ''' also in a zone with half an hour.
     ''' </summary>
     <Fact>
     Public Sub UpdateShowsTheSiderealTimeOfNow()
         Dim f As Form1 = Window.Fresh()
         f.TabControlEX1.SelectedTab = f.PicMoon1
-        f.btnUpdate.PerformClick()
-        Dim n As Date = Now
-        Dim expected As Double = sidereal.LocalApparentGreenwichSiderealTime(astro.Julday2(n.Year, n.Month, n.Day + n.TimeOfDay.TotalDays, True), 0)
-        Dim shown As Double = TimeSpan.Parse(f.lblSide.Text).TotalHours
-        Assert.InRange((shown - expected + 36) Mod 24 - 12, -0.002, 0.002)
+        For Each zone As Decimal In {0D, 5.5D}
+            f.numTimeZone.Value = zone
+            For Each show As Action In {Sub() f.btnUpdate.PerformClick(), Sub() Reflect(f, "Timer2_Tick", f.Timer2, EventArgs.Empty)}
+                show()
+                Dim n As Date = Now.AddHours(-zone)
+                Dim expected As Double = sidereal.LocalApparentGreenwichSiderealTime(astro.Julday2(n.Year, n.Month, n.Day + n.TimeOfDay.TotalDays, True), 0)
+                Dim shown As Double = TimeSpan.Parse(f.lblSide.Text).TotalHours
+                Assert.InRange((shown - expected + 36) Mod 24 - 12, -0.002, 0.002)
+            Next
+        Next
     End Sub
 
     ''' <summary>

@@ -61,6 +61,12 @@ Public Class MailTests
         Assert.Contains("Sky has remained clear for 5 minutes.", mail)
         Assert.Equal("Sky Cleared", Shown(Of frmSim)().lblAlert.Text)
         Assert.Empty(Window.Messages)
+        ' With a port that is no number the mail fails with a message; the window still opens.
+        Shown(Of frmSim)().Close()
+        f.txtPort.Text = "x"
+        Answering(Sub() Reflect(f.tmr_alert, "OnTick", EventArgs.Empty))
+        Assert.Single(Window.Messages)
+        Assert.Equal("Sky Cleared", Shown(Of frmSim)().lblAlert.Text)
     End Sub
 
     <Fact>
@@ -73,6 +79,14 @@ Public Class MailTests
         f.chkAuth.Checked = False
         Answering(Sub() f.btn_TestEmail.PerformClick())
         Assert.Equal({"Please enter a valid e-mail adddress to send from.", "Please enter a username and password for this SMTP server", "Please enter a valid SMTP server"}, Window.Messages)
+        Assert.Equal("Test E-Mail", f.btn_TestEmail.Text)
+        Assert.True(f.btn_TestEmail.Enabled)
+        ' A malformed From address or a port that is no number is reported, and the button restored.
+        f.txtSMTP.Text = "localhost" : f.txtFrom.Text = "observer@"
+        Answering(Sub() f.btn_TestEmail.PerformClick())
+        f.txtFrom.Text = "observer@example.org" : f.txtPort.Text = "x"
+        Answering(Sub() f.btn_TestEmail.PerformClick())
+        Assert.Equal(5, Window.Messages.Count)
         Assert.Equal("Test E-Mail", f.btn_TestEmail.Text)
         Assert.True(f.btn_TestEmail.Enabled)
     End Sub

@@ -90,11 +90,16 @@ Public Class SensorTests
         Assert.Equal("25.75C", f.lblClarity.Text)
     End Sub
 
+    ''' <summary>
+    ''' Below 2 °C ambient, rain shows the snow picture, from the same graphics folder.
+    ''' </summary>
     <Fact>
     Public Sub NegativeAmbientAndHighSkyBytesDecode()
         Dim f As Form1 = Polling(-25.3, -3.5, 20)
         Tick(f)
         Assert.Equal({"-25.30C", "-03.50C"}, {f.lblSkySumm.Text, f.lblSummTemp.Text})
+        Reflect(f, "rainlevel", 3)
+        Assert.Equal("graphics\C5_F0_R0_S1.bmp", Reflect(f, "ChoosePic", -3.5F, 1))
     End Sub
 
     <Fact>
