@@ -313,23 +313,23 @@ Partial Public Class Form1
         SunPosition = Sun.GetSunAltAz(fJD, fLocalSiderealTime, fLongitude, fLatitude)
 
         lblSunAlt.Text = Format(SunPosition.Y, "###.0") & "°"
-        ' These bounds use >= on the upper side, so exactly -6 is "(Daytime)" and exactly -12 is
+        ' These bounds use >= on the upper side, so exactly 0 is "(Daytime)" and exactly -6 is
         ' "(Civil Twilight)".
-        If SunPosition.Y >= -6 Then lblSunState.Text = "(Daytime)"
-        If SunPosition.Y >= -12 And SunPosition.Y < -6 Then lblSunState.Text = "(Civil Twilight)"
-        If SunPosition.Y >= -18 And SunPosition.Y < -12 Then lblSunState.Text = "(Nautical Twilight)"
+        If SunPosition.Y >= 0 Then lblSunState.Text = "(Daytime)"
+        If SunPosition.Y >= -6 And SunPosition.Y < 0 Then lblSunState.Text = "(Civil Twilight)"
+        If SunPosition.Y >= -12 And SunPosition.Y < -6 Then lblSunState.Text = "(Nautical Twilight)"
+        If SunPosition.Y >= -18 And SunPosition.Y < -12 Then lblSunState.Text = "(Astronomical Twilight)"
         If SunPosition.Y < -18 Then lblSunState.Text = "(No Twilight)"
 
         MoonInfo = MoonPhase()
         ' Int truncates, so 99.9% is shown as 99%.
         lblMoonPhase.Text = Int(MoonInfo.illuminated_fraction * 100) & "%"
 
-        ' The correction is subtracted below the horizon and added above it, so it always moves
-        ' the shown moon altitude away from zero. Only the displayed moon value is corrected; the
-        ' sun is not.
+        ' The correction is added below the horizon and above it, so it always raises the shown
+        ' moon altitude. Only the displayed moon value is corrected; the sun is not.
         TrueAlt = Refraction.RefractionFromTrue(MoonPosition.Y, 1013, 10)
         If MoonPosition.Y < 0 Then
-            MoonPosition.Y -= TrueAlt
+            MoonPosition.Y += TrueAlt
         Else
             MoonPosition.Y += TrueAlt
         End If

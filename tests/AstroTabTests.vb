@@ -58,6 +58,32 @@ Public Class AstroTabTests
     End Sub
 
     ''' <summary>
+    ''' Save Settings and Update show one sky alike: on the equator where the sun is in civil
+    ''' twilight, and where the moon is a few degrees below the horizon.
+    ''' </summary>
+    <Fact>
+    Public Sub SaveAndUpdateShowTheSameSunStateAndMoonAltitude()
+        Dim f As Form1 = SettingsTab()
+        f.numTimeZone.Value = 0
+        Dim n As Date = Now
+        Dim jd As Double = astro.Julday2(n.Year, n.Month, n.Day + n.TimeOfDay.TotalDays, True)
+        Dim gmst As Double = sidereal.MeanGreenwichSiderealTime(jd)
+        Dim west As IEnumerable(Of Integer) = Enumerable.Range(-179, 360)
+        For Each longitude As Integer In {west.First(Function(l) Sun.GetSunAltAz(jd, gmst, l, 0).Y < -1 And Sun.GetSunAltAz(jd, gmst, l, 0).Y > -5),
+                                          west.First(Function(l) Moon.GetMoonAltAz(jd, gmst, l, 0).Y < -3 And Moon.GetMoonAltAz(jd, gmst, l, 0).Y > -10)}
+            f.TabControlEX1.SelectedTab = f.TabPageEX4
+            f.txtLatD.Text = "0" : f.txtLatM.Text = "0" : f.txtLatS.Text = "0"
+            f.txtLongD.Text = CStr(Math.Abs(longitude)) : f.txtLongM.Text = "0" : f.txtLongS.Text = "0" : f.cmbEW.SelectedIndex = If(longitude >= 0, 1, 0)
+            Answering(Sub() f.btnSave.PerformClick())
+            Dim saved() As String = {f.lblSunState.Text, f.lblMoonAlt.Text}
+            f.TabControlEX1.SelectedTab = f.PicMoon1
+            f.btnUpdate.PerformClick()
+            Assert.Equal(saved(0), f.lblSunState.Text)
+            Assert.InRange(CDbl(f.lblMoonAlt.Text.TrimEnd("°"c)) - CDbl(saved(1).TrimEnd("°"c)), -0.2, 0.2)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' The moon's illuminated fraction is that of the local clock less the zone and DST offset.
     ''' </summary>
     <Fact>
