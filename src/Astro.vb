@@ -47,8 +47,8 @@ Public Class astro
             m -= Floor(m)
             Dim dm As Double = 1, H As Double = 0
             For iteration As Integer = 1 To 20
-                Dim alpha As Double = Interpolate.m(m, ra(0), ra(1), ra(2))
-                Dim delta As Double = Interpolate.m(m, dec(0), dec(1), dec(2)) * Rad
+                Dim alpha As Double = Interpolate.FromThree(m, ra(0), ra(1), ra(2))
+                Dim delta As Double = Interpolate.FromThree(m, dec(0), dec(1), dec(2)) * Rad
                 H = coordxform.MapTo0To360Range(theta0 + 360.985647 * m - Longitude - alpha)
                 If H > 180 Then H -= 360
                 If k = 0 Then
@@ -227,7 +227,7 @@ Public Class sidereal
     End Function
 
     ' Local apparent sidereal time in hours, for a longitude positive west.
-    Public Shared Function LocalApparentGreenwichSiderealTime(ByVal JD As Double, ByVal Longitude As Double) As Double
+    Public Shared Function LocalApparentSiderealTime(ByVal JD As Double, ByVal Longitude As Double) As Double
         Return coordxform.MapTo0To360Range(ApparentGreenwichSiderealTime(JD) * 15 - Longitude) / 15
     End Function
 End Class

@@ -93,7 +93,7 @@ Partial Class Form1
         Me.txtDryLevel = New System.Windows.Forms.TextBox()
         Me.btn_Calibrate = New System.Windows.Forms.Button()
         Me.raingraph = New ZedGraph.ZedGraphControl()
-        Me.PicMoon1 = New Dotnetrix.Controls.TabPageEX()
+        Me.TabPageAstro = New Dotnetrix.Controls.TabPageEX()
         Me.GroupBox9 = New System.Windows.Forms.GroupBox()
         Me.btnUpdate = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
@@ -276,7 +276,7 @@ Partial Class Form1
         Me.TabPageEX2.SuspendLayout()
         Me.Rain.SuspendLayout()
         Me.GroupBox13.SuspendLayout()
-        Me.PicMoon1.SuspendLayout()
+        Me.TabPageAstro.SuspendLayout()
         Me.GroupBox9.SuspendLayout()
         CType(Me.picPlanner, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox8.SuspendLayout()
@@ -309,7 +309,7 @@ Partial Class Form1
         Me.TabControlEX1.Controls.Add(Me.TabPageEX1)
         Me.TabControlEX1.Controls.Add(Me.TabPageEX2)
         Me.TabControlEX1.Controls.Add(Me.Rain)
-        Me.TabControlEX1.Controls.Add(Me.PicMoon1)
+        Me.TabControlEX1.Controls.Add(Me.TabPageAstro)
         Me.TabControlEX1.Controls.Add(Me.TabPageEX4)
         Me.TabControlEX1.Controls.Add(Me.TabPageEX3)
         Me.TabControlEX1.FlatBorderColor = System.Drawing.Color.Maroon
@@ -1262,25 +1262,25 @@ Partial Class Form1
         Me.raingraph.Size = New System.Drawing.Size(760, 292)
         Me.raingraph.TabIndex = 50
         '
-        'PicMoon1
+        'TabPageAstro
         '
-        Me.PicMoon1.Controls.Add(Me.GroupBox9)
-        Me.PicMoon1.Controls.Add(Me.GroupBox8)
-        Me.PicMoon1.Controls.Add(Me.GroupBox7)
-        Me.PicMoon1.Controls.Add(Me.GroupBox6)
-        Me.PicMoon1.Controls.Add(Me.Label60)
-        Me.PicMoon1.Controls.Add(Me.lblSideGW)
-        Me.PicMoon1.Controls.Add(Me.Label33)
-        Me.PicMoon1.Controls.Add(Me.lblSide)
-        Me.PicMoon1.Controls.Add(Me.Label34)
-        Me.PicMoon1.Controls.Add(Me.lblLocal)
-        Me.PicMoon1.Controls.Add(Me.Label30)
-        Me.PicMoon1.ForeColor = System.Drawing.Color.WhiteSmoke
-        Me.PicMoon1.Location = New System.Drawing.Point(4, 25)
-        Me.PicMoon1.Name = "PicMoon1"
-        Me.PicMoon1.Size = New System.Drawing.Size(804, 505)
-        Me.PicMoon1.TabIndex = 2
-        Me.PicMoon1.Text = "Astro"
+        Me.TabPageAstro.Controls.Add(Me.GroupBox9)
+        Me.TabPageAstro.Controls.Add(Me.GroupBox8)
+        Me.TabPageAstro.Controls.Add(Me.GroupBox7)
+        Me.TabPageAstro.Controls.Add(Me.GroupBox6)
+        Me.TabPageAstro.Controls.Add(Me.Label60)
+        Me.TabPageAstro.Controls.Add(Me.lblSideGW)
+        Me.TabPageAstro.Controls.Add(Me.Label33)
+        Me.TabPageAstro.Controls.Add(Me.lblSide)
+        Me.TabPageAstro.Controls.Add(Me.Label34)
+        Me.TabPageAstro.Controls.Add(Me.lblLocal)
+        Me.TabPageAstro.Controls.Add(Me.Label30)
+        Me.TabPageAstro.ForeColor = System.Drawing.Color.WhiteSmoke
+        Me.TabPageAstro.Location = New System.Drawing.Point(4, 25)
+        Me.TabPageAstro.Name = "TabPageAstro"
+        Me.TabPageAstro.Size = New System.Drawing.Size(804, 505)
+        Me.TabPageAstro.TabIndex = 2
+        Me.TabPageAstro.Text = "Astro"
         '
         'GroupBox9
         '
@@ -3271,8 +3271,8 @@ Partial Class Form1
         Me.Rain.PerformLayout()
         Me.GroupBox13.ResumeLayout(False)
         Me.GroupBox13.PerformLayout()
-        Me.PicMoon1.ResumeLayout(False)
-        Me.PicMoon1.PerformLayout()
+        Me.TabPageAstro.ResumeLayout(False)
+        Me.TabPageAstro.PerformLayout()
         Me.GroupBox9.ResumeLayout(False)
         CType(Me.picPlanner, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox8.ResumeLayout(False)

@@ -130,10 +130,8 @@ Partial Public Class Form1
         ' This is the UT time of day as a fraction of a day: 18:00:00 gives 0.75.
         norm_time = (hour + ((minute / 60) + (second / 3600))) / 24
 
-        Dim dbl As Double
         ' The day argument carries the time as a fraction, so day 10 at 18:00 UT passes 10.75.
-        dbl = Day + norm_time
-        JD = astro.Julday2(Year, Month, dbl, True)
+        JD = astro.Julday2(Year, Month, Day + norm_time, True)
 
 
         mylong = GetASCOMVal("Longitude")
@@ -142,7 +140,7 @@ Partial Public Class Form1
         Dim temp As Double
         ' Both the longitude and the latitude below are read from the ASCOM profile, not from the
         ' device.
-        local = sidereal.LocalApparentGreenwichSiderealTime(JD, mylong)
+        local = sidereal.LocalApparentSiderealTime(JD, mylong)
         greenwichsid = sidereal.ApparentGreenwichSiderealTime(JD)
 
         'Display local sidereal time
@@ -254,7 +252,7 @@ Partial Public Class Form1
     '***Choose Sky Picture*
     '***********************
     Private Function ChoosePic(ByVal amb As Single, ByVal status As Integer) As String
-        Dim boolstate As Boolean, sensor As Integer
+        Dim boolstate As Boolean
         Dim pic As String
         pic = "graphics\C"
         pic = pic + (6 - status).ToString + "_F"
@@ -264,8 +262,7 @@ Partial Public Class Form1
         Else
             pic += "0"
         End If
-        sensor = rainlevel
-        Select Case sensor
+        Select Case rainlevel
             Case 1
                 'Its dry
                 pic += "_R0_S0.bmp"

@@ -92,7 +92,7 @@ Partial Public Class Form1
 
     ' xb declarations  
     Private comm As New CommManager   ' CommManager class was created to provide a level of 
-    ' abstraction to SerialStar
+    ' abstraction to SerialPort
 
     Dim israining As Boolean = False
 

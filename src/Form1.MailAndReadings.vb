@@ -174,7 +174,7 @@ Partial Public Class Form1
         Dim regFrom As String = "^[a-zA-Z][\w\.-]*[a-zA-Z0-9]@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z\.]*[a-zA-Z]$"
         ' An empty field passes. Otherwise the address needs at least two characters before the @,
         ' a domain part of at least two characters, and a final part of at least two letters.
-        If RegExp(regFrom, CType(txtFrom.Text, String)) = False And txtFrom.Text <> vbNullString Then
+        If RegExp(regFrom, txtFrom.Text) = False And txtFrom.Text <> vbNullString Then
             MsgBox("Please enter a valid e-mail address", , msgboxstr) : txtFrom.Focus() : txtFrom.SelectAll()
             Return
         End If
@@ -294,8 +294,8 @@ Partial Public Class Form1
 
         Dim sid As New sidereal
 
-        Dim DD, GH_G As Double
-        Dim LM_L As Double
+        Dim DD, greenwichsid As Double
+        Dim mylong As Double
         Dim TS As String
         Dim dtUTCDate As Date
 
@@ -329,17 +329,17 @@ Partial Public Class Form1
         dblFracDay = ((intHour + intMinute / 60.0#) + (intSecond / 3600.0#)) / 24.0#
         DD = astro.Julday2(intYear, intMonth, intDate + dblFracDay, True)
 
-        LM_L = GetASCOMVal("Longitude")
+        mylong = GetASCOMVal("Longitude")
 
         'get sideral time at Greenwich and local
-        Dim lst As Double = sid.LocalApparentGreenwichSiderealTime(DD, LM_L)
-        GH_G = sid.ApparentGreenwichSiderealTime(DD)
+        Dim lst As Double = sid.LocalApparentSiderealTime(DD, mylong)
+        greenwichsid = sid.ApparentGreenwichSiderealTime(DD)
 
         SideL = coordxform.DegreesToDMS(lst)
 
         lblLocal.Text = TS
         lblSide.Text = Format(SideL.D, "00") & ":" & Format(SideL.M, "00") & ":" & Format(Int(SideL.S), "00")
-        SideL = coordxform.DegreesToDMS(GH_G)
+        SideL = coordxform.DegreesToDMS(greenwichsid)
         lblSideGW.Text = Format(SideL.D, "00") & ":" & Format(SideL.M, "00") & ":" & Format(Int(SideL.S), "00")
 
 #Region "Objects Info"
@@ -390,7 +390,7 @@ Partial Public Class Form1
         '	2 = "Waxing"
         '	3 = "Waning"
 
-        Select Case CType(moonFrac.Waxing, Integer)
+        Select Case moonFrac.Waxing
             ' A Waxing value outside 0..3 matches no case and leaves the previous label text.
             Case 0
                 lblMoonState.Text = " (Full Moon)"
@@ -412,8 +412,8 @@ Partial Public Class Form1
     Private Function readtemp() As Single
         Dim high As Integer
         Dim low As Integer
-        Dim neg As Boolean
-        Dim hex As Integer
+        Dim positive As Boolean
+        Dim whole As Integer
         Dim dec As Single
         Dim val As Single
         Dim dataout As String
@@ -462,26 +462,26 @@ Partial Public Class Form1
             ' 0.0, not the -99 returned when there is no connection.
             val = low + (high * 256)
             ' Bit 15 marks a two's-complement negative reading. 65536 - val turns it into its
-            ' magnitude, and neg = False selects the negated result below. For 0xFE70 (65136) the
-            ' magnitude is 400.
+            ' magnitude, and positive = False selects the negated result below. For 0xFE70 (65136)
+            ' the magnitude is 400.
             If val And 32768 Then
-                neg = False
+                positive = False
                 val = 65536 - val
             Else
-                neg = True
+                positive = True
             End If
 
             ' The magnitude is in sixteenths of a degree. The upper bits give the whole part and
             ' the low four bits the fraction. 400 gives 25 + 0/16, so 25.0, or -25.0 on the
             ' negative branch.
-            hex = val >> 4
+            whole = val >> 4
             dec = val And 15
             dec = dec / 16
 
-            If neg = False Then : val = (hex + dec) * -1
+            If positive = False Then : val = (whole + dec) * -1
                 readtemp = val
             Else
-                val = hex + dec
+                val = whole + dec
                 readtemp = val
             End If
         Else : readtemp = -99
@@ -549,16 +549,16 @@ Partial Public Class Form1
             Dim profileStore As ASCOM.Helper.Profile
             profileStore = New ASCOM.Helper.Profile()
             profileStore.DeviceTypeV = "SafetyMonitor"
-            Dim driftraincurrentAmt As Single
+            Dim storedDry As Single
 
-            driftraincurrentAmt = GetASCOMVal("Dry")
+            storedDry = GetASCOMVal("Dry")
             ' This follows the same cycle as the sky simulation. The first part gives one below
             ' the dry level and the rest one above the heavy level, each shifted by the stored Dry
             ' value.
             If simraincounter < simrainmax Then
-                GetRain = CSng(txtDryLevel.Text) - 1 + driftraincurrentAmt
+                GetRain = CSng(txtDryLevel.Text) - 1 + storedDry
             Else
-                GetRain = CSng(txtHeavyLevel.Text) + 1 + driftraincurrentAmt
+                GetRain = CSng(txtHeavyLevel.Text) + 1 + storedDry
             End If
             simraincounter += 1
             If simraincounter > (simrainmax * 2) Then

@@ -40,9 +40,7 @@ Partial Public Class Form1
         ' (m - X) / 20 runs from 0 to 24.
         For m = marginpoint.X To marginpoint.X + 480 Step 20
             g.DrawLine(New Pen(BarColor), New Point(m, marginpoint.Y), New Point(m, marginpoint.Y + 5))
-            ' Under Option Strict Off, the string "20" is converted back to a number, so the label
-            ' is a plain hour count.
-            g.DrawString((m - marginpoint.X) / (20).ToString(), New Font("Arial", 8.25), Sbrush, New Point(m - 6, 87))
+            g.DrawString((m - marginpoint.X) / 20, New Font("Arial", 8.25), Sbrush, New Point(m - 6, 87))
         Next
 
         'draw planner info
@@ -61,7 +59,7 @@ Partial Public Class Form1
         Dim FracIncrement As Double
 
         Dim fJD As Double  '//Julian Day
-        fJD = CDbl(astro.Julday2(day.Year, day.Month, day.Day + FracIncrement, True))
+        fJD = astro.Julday2(day.Year, day.Month, day.Day + FracIncrement, True)
 
         Dim fLongitude, fLatitude As Double
         ' If reading fails, latitude and longitude stay at 0 and the planner is drawn for that
@@ -76,11 +74,11 @@ Partial Public Class Form1
         Dim moonPen As New Pen(Color.White, intsize)  'color
         Dim Ypen As Pen = Pens.White
 
-        Dim lngInt As Integer
+        Dim moonLight As Integer
         Dim intTimeDif As Double
         intTimeDif = 0
         If chkDST.Checked Then intTimeDif += 1 / 24
-        intTimeDif += CDec(numTimeZone.Value / 24)
+        intTimeDif += numTimeZone.Value / 24
 
         Dim SunPosition As objects.CAA2DCoordinate
         Dim MoonPosition As objects.CAA2DCoordinate
@@ -89,16 +87,16 @@ Partial Public Class Form1
             ' Each pixel column is 3 minutes, so the 480 columns span 1440 minutes, one full day.
             ' For example, m = ptArea1.X + 20 gives 60/1440 = 1/24 day, which is 01:00 local.
             FracIncrement = ((m - ptArea1.X) * 3 / 1440)
-            fJD = CDbl(astro.Julday2(day.Year, day.Month, day.Day + FracIncrement, True))
+            fJD = astro.Julday2(day.Year, day.Month, day.Day + FracIncrement, True)
             ' The time zone and DST offset is subtracted in days, turning the local planner time
             ' into UT. For example, zone +2 with DST gives 3/24 day.
             fJD -= intTimeDif
-            Dim TSeconds As Double
-            TSeconds = sidereal.MeanGreenwichSiderealTime(fJD)
+            Dim fMeanSiderealTime As Double
+            fMeanSiderealTime = sidereal.MeanGreenwichSiderealTime(fJD)
 
 
-            MoonPosition = Moon.GetMoonAltAz(fJD, TSeconds, fLongitude, fLatitude)
-            SunPosition = Sun.GetSunAltAz(fJD, TSeconds, fLongitude, fLatitude)
+            MoonPosition = Moon.GetMoonAltAz(fJD, fMeanSiderealTime, fLongitude, fLatitude)
+            SunPosition = Sun.GetSunAltAz(fJD, fMeanSiderealTime, fLongitude, fLatitude)
             MoonInfo = MoonIlluminatedFraction.GetMoonIllumination(fJD)
 
 
@@ -161,20 +159,20 @@ Partial Public Class Form1
 
 
                 If MoonInfo.illuminated_fraction < 0 Then
-                    lngInt = 0
+                    moonLight = 0
                 End If
                 If MoonInfo.illuminated_fraction >= 0 And MoonInfo.illuminated_fraction < 0.3 Then
-                    lngInt = 10
+                    moonLight = 10
                 End If
                 If MoonInfo.illuminated_fraction >= 0.3 And MoonInfo.illuminated_fraction < 0.7 Then
-                    lngInt = 20
+                    moonLight = 20
                 End If
                 If MoonInfo.illuminated_fraction >= 0.7 Then
-                    lngInt = 25
+                    moonLight = 25
                 End If
                 ' j is 0, 1, 2 or 4 from the moon altitude, so a high, bright moon adds up to 25 *
                 ' 4 = 100.
-                lngInt = lngInt * j
+                moonLight = moonLight * j
 
                 If SunPosition.Y < -18 Then
                     i = 0
@@ -197,10 +195,10 @@ Partial Public Class Form1
                 End If
 
                 Dim l As Integer
-                ' i (sun, 0 to 100) plus lngInt (moon, 0 to 100) is averaged, scaled to 0 to 255
-                ' and lifted by 15. For example, i = 50 and lngInt = 40 gives 15 + 45 * 2.55 =
+                ' i (sun, 0 to 100) plus moonLight (moon, 0 to 100) is averaged, scaled to 0 to 255
+                ' and lifted by 15. For example, i = 50 and moonLight = 40 gives 15 + 45 * 2.55 =
                 ' 129.75, stored as 130.
-                l = 15 + ((i + lngInt) / 2 * 2.55)
+                l = 15 + ((i + moonLight) / 2 * 2.55)
                 ' The +15 can push l up to 270. Without the clamp, 255 - l would go negative and
                 ' Color.FromArgb would throw.
                 If l > 255 Then
@@ -289,9 +287,9 @@ Partial Public Class Form1
         fDecHours = (currentTime.Hour + currentTime.Minute / 60 + currentTime.Second / 3600) / 24
 
         Dim fJD As Double  '//Julian Day
-        fJD = CDbl(astro.Julday2(currentTime.Year, currentTime.Month, currentTime.Day + fDecHours, True))
+        fJD = astro.Julday2(currentTime.Year, currentTime.Month, currentTime.Day + fDecHours, True)
 
-        Dim fLocalSiderealTime As Double
+        Dim fMeanSiderealTime As Double
 
         ' If either value fails to read or convert, the altitudes are computed with 0 for that
         ' value and for any value after it.
@@ -302,15 +300,15 @@ Partial Public Class Form1
 
         End Try
 
-        fLocalSiderealTime = sidereal.MeanGreenwichSiderealTime(fJD)
+        fMeanSiderealTime = sidereal.MeanGreenwichSiderealTime(fJD)
 
         Dim MoonPosition As objects.CAA2DCoordinate
         Dim SunPosition As objects.CAA2DCoordinate
         Dim MoonInfo As MoonIlluminatedFraction.MoonIllumFrac
-        Dim TrueAlt As Double
+        Dim fRefraction As Double
 
-        MoonPosition = Moon.GetMoonAltAz(fJD, fLocalSiderealTime, fLongitude, fLatitude)
-        SunPosition = Sun.GetSunAltAz(fJD, fLocalSiderealTime, fLongitude, fLatitude)
+        MoonPosition = Moon.GetMoonAltAz(fJD, fMeanSiderealTime, fLongitude, fLatitude)
+        SunPosition = Sun.GetSunAltAz(fJD, fMeanSiderealTime, fLongitude, fLatitude)
 
         lblSunAlt.Text = Format(SunPosition.Y, "###.0") & "°"
         ' These bounds use >= on the upper side, so exactly 0 is "(Daytime)" and exactly -6 is
@@ -327,11 +325,11 @@ Partial Public Class Form1
 
         ' The correction is added below the horizon and above it, so it always raises the shown
         ' moon altitude. Only the displayed moon value is corrected; the sun is not.
-        TrueAlt = Refraction.RefractionFromTrue(MoonPosition.Y, 1013, 10)
+        fRefraction = Refraction.RefractionFromTrue(MoonPosition.Y, 1013, 10)
         If MoonPosition.Y < 0 Then
-            MoonPosition.Y += TrueAlt
+            MoonPosition.Y += fRefraction
         Else
-            MoonPosition.Y += TrueAlt
+            MoonPosition.Y += fRefraction
         End If
 
 
@@ -509,10 +507,10 @@ Partial Public Class Form1
         oProfile.DeviceTypeV = "SafetyMonitor"
 
 
-        Dim WetMaxTemp, DryMaxTemp As Integer
+        Dim WetPoint, DryPoint As Integer
         Try
-            WetMaxTemp = CInt(GetASCOMVal("Wet"))
-            DryMaxTemp = CInt(GetASCOMVal("Dry"))
+            WetPoint = CInt(GetASCOMVal("Wet"))
+            DryPoint = CInt(GetASCOMVal("Dry"))
         Catch ex As Exception
 
         End Try
@@ -537,7 +535,7 @@ Partial Public Class Form1
             With raingraph.GraphPane
                 ' The rain axis top is Wet + 5 - Dry in both unit modes. For example, Wet 30 and
                 ' Dry 10 gives 25. If the read throws, the values left at 0 give a top of 5.
-                .YAxis.Scale.Max = WetMaxTemp + 5 - DryMaxTemp
+                .YAxis.Scale.Max = WetPoint + 5 - DryPoint
                 .YAxis.Scale.Min = -2
             End With
         Else
@@ -557,7 +555,7 @@ Partial Public Class Form1
             End With
             ''''Rain
             With raingraph.GraphPane
-                .YAxis.Scale.Max = WetMaxTemp + 5 - DryMaxTemp
+                .YAxis.Scale.Max = WetPoint + 5 - DryPoint
                 .YAxis.Scale.Min = -2
             End With
         End If

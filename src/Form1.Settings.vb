@@ -359,10 +359,10 @@ Partial Public Class Form1
     ''' nearest second. For example, 51.5125 is 185445 seconds: D=51, M=30, S=45. A negative input
     ''' would not split correctly, which is why callers pass Math.Abs of the value.
     ''' </summary>
-    Private Function Dbl2LatLong(decimus As Double) As objects.CAADMS
+    Private Function Dbl2LatLong(degrees As Double) As objects.CAADMS
         Dim dms As New objects.CAADMS
 
-        Dim seconds As Long = Math.Round(decimus * 3600)
+        Dim seconds As Long = Math.Round(degrees * 3600)
         dms.D = seconds \ 3600
         dms.M = (seconds \ 60) Mod 60
         dms.S = seconds Mod 60
@@ -459,9 +459,9 @@ Partial Public Class Form1
 
         Dim lAstro As New astro
         ' Fraction of the current day
-        Dim lJulianDate As Double = (MoonHours + MoonMinutes / 60.0 + MoonSeconds / 3600.0) / 24.0
+        Dim lDayFraction As Double = (MoonHours + MoonMinutes / 60.0 + MoonSeconds / 3600.0) / 24.0
         ' Moon illumination for current day and current time
-        Dim lDoubleJD As Double = astro.Julday2(MoonYear, MoonMonth, MoonDay + lJulianDate, True)
+        Dim lDoubleJD As Double = astro.Julday2(MoonYear, MoonMonth, MoonDay + lDayFraction, True)
 
         Dim lMoonFrac As MoonIlluminatedFraction.MoonIllumFrac = MoonIlluminatedFraction.GetMoonIllumination(lDoubleJD)
         ' Moon illumination one hour later

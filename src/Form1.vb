@@ -29,11 +29,7 @@ Partial Public Class Form1
     Friend WithEvents PicMoon As System.Windows.Forms.PictureBox
     Friend WithEvents Pic1 As System.Windows.Forms.PictureBox
     Friend WithEvents lblStatus As System.Windows.Forms.Label
-    ''' <summary>
-    ''' PicMoon1 is a TabPageEX, not a PictureBox, despite the name. Code must treat it as a tab
-    ''' page.
-    ''' </summary>
-    Friend WithEvents PicMoon1 As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents TabPageAstro As Dotnetrix.Controls.TabPageEX
     Friend WithEvents TabPageEX4 As Dotnetrix.Controls.TabPageEX
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents chk_alert_email As System.Windows.Forms.CheckBox

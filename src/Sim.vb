@@ -4,7 +4,7 @@ Public Class Interpolate
     'Finite-Difference Formulas
 
     'n = fractional interval between Y2 and desired value
-    Public Shared Function m(ByVal n As Double, ByVal Y1 As Double, ByVal Y2 As Double, ByVal Y3 As Double) As Double
+    Public Shared Function FromThree(ByVal n As Double, ByVal Y1 As Double, ByVal Y2 As Double, ByVal Y3 As Double) As Double
 
         'first order differentials
         Dim d1a As Double = Y2 - Y1
@@ -21,7 +21,7 @@ Public Class Interpolate
 End Class
 Public Class EquationOfTime
     'http://www.srrb.noaa.gov/highlights/sunrise/sunrise.html
-    Public Shared Function p(ByVal jd As Double) As Double
+    Public Shared Function Minutes(ByVal jd As Double) As Double
         Dim L, jc As Double
         Dim jc2, jc3, jc4, jc5 As Double
         Dim coord As objects.CAA2DCoordinate
@@ -46,14 +46,14 @@ Public Class EquationOfTime
         Dim Ob As Double = Nutation.TrueObliquityOfEcliptic(jd)
         ' Ob must still be in degrees for this call. It is converted to radians only afterwards,
         ' for Cos.
-        coord = Coordxform.Ecliptic2Equatorial(El, ElB, Ob)
+        coord = coordxform.Ecliptic2Equatorial(El, ElB, Ob)
 
         ' Variable for equation of time
-        Ob = Coordxform.DegreesToRadians(Ob)
+        Ob = coordxform.DegreesToRadians(Ob)
 
         ' X is scaled by 15 degrees per hour, and the nutation term is passed as arc seconds. At 4
         ' minutes per degree, a result of 1 degree comes out as 4 minutes of time.
-        Dim EtO As Double = L - 0.0057183 - coord.X * 15 + coordxform.DMSToDegrees(0, 0, nutation.NutationInLongitude(jd), True) * Cos(Ob)
+        Dim EtO As Double = L - 0.0057183 - coord.X * 15 + coordxform.DMSToDegrees(0, 0, Nutation.NutationInLongitude(jd), True) * Cos(Ob)
 
         ' Values above 180 wrap to negative. For example, 359 becomes -1, which returns -4
         ' minutes.
@@ -71,26 +71,19 @@ End Class
 Public Class Refraction
     
     Public Shared Function RefractionFromApparent(ByVal Altitude As Double, ByVal Pressure As Double, ByVal Temperature As Double) As Double
-        Dim Refraction As Double
-
         ' Altitudes below this are clamped to it, so Altitude+4.4 never reaches zero.
         If Altitude <= -1.6962987799993996 Then Altitude = -1.6962987799993996
 
         'for apparent altitude 
-        Refraction = (1 / Tan(coordxform.DegreesToRadians(Altitude + (7.31 / (Altitude + 4.4)))) + 0.0013515) * (Pressure / 1010 * 283 / (273 + Temperature)) / 60
-
-        Return Refraction
+        Return (1 / Tan(coordxform.DegreesToRadians(Altitude + (7.31 / (Altitude + 4.4)))) + 0.0013515) * (Pressure / 1010 * 283 / (273 + Temperature)) / 60
 
     End Function
     Public Shared Function RefractionFromTrue(ByVal Altitude As Double, ByVal Pressure As Double, ByVal Temperature As Double) As Double
-        Dim Refraction As Double
-
         ' Altitudes below this are clamped to it, so Altitude+5.11 never reaches zero.
         If Altitude <= -1.9006387000003735 Then Altitude = -1.9006387000003735
 
         'for true altitude
-        Refraction = (1.02 / Tan(coordxform.DegreesToRadians(Altitude + (10.3 / (Altitude + 5.11)))) + 0.0019279) * (Pressure / 1010 * 283 / (273 + Temperature)) / 60
-        Return Refraction
+        Return (1.02 / Tan(coordxform.DegreesToRadians(Altitude + (10.3 / (Altitude + 5.11)))) + 0.0019279) * (Pressure / 1010 * 283 / (273 + Temperature)) / 60
 
     End Function
 End Class

@@ -8,7 +8,7 @@ Public Class frmRainCalib
         Form1.Timer1.Enabled = False
         Form1.Timer2.Enabled = False
         Dim Status As Integer, readingArray(10) As Double
-        Dim avrget As Double
+        Dim average As Double
         Dim n As Integer
         Dim pProfile As ASCOM.Helper.Profile
         pProfile = New ASCOM.Helper.Profile()
@@ -21,22 +21,22 @@ Public Class frmRainCalib
             lblInstruction.Text = "Pelmeno is now measuring the dry sensor"
             lblProgress.Text = "Please wait....Measuring"
             Application.DoEvents()
-            avrget = 0
+            average = 0
 
             ' Ten readings are averaged. If they sum to 4500, the dry point is 450.0.
             For n = 0 To 9
 
                 readingArray(n) = Form1.GetRain
 
-                avrget = avrget + readingArray(n)
+                average = average + readingArray(n)
 
             Next
 
-            avrget = avrget / 10
+            average = average / 10
 
-            dry = avrget
-            pProfile.WriteValue(drivername, "Dry", avrget.ToString)
-            lblInstruction.Text = "Measured, DRY value is " + Format(avrget, "###.0")
+            dry = average
+            pProfile.WriteValue(drivername, "Dry", average.ToString)
+            lblInstruction.Text = "Measured, DRY value is " + Format(average, "###.0")
             lblProgress.Text = "Sensor calibrated to dry point."
             btnNext.Text = "Finish"
             btnNext.Enabled = True

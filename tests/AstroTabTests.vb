@@ -44,13 +44,13 @@ Public Class AstroTabTests
     <Fact>
     Public Sub UpdateShowsTheSiderealTimeOfNow()
         Dim f As Form1 = Window.Fresh()
-        f.TabControlEX1.SelectedTab = f.PicMoon1
+        f.TabControlEX1.SelectedTab = f.TabPageAstro
         For Each zone As Decimal In {0D, 5.5D}
             f.numTimeZone.Value = zone
             For Each show As Action In {Sub() f.btnUpdate.PerformClick(), Sub() Reflect(f, "Timer2_Tick", f.Timer2, EventArgs.Empty)}
                 show()
                 Dim n As Date = Now.AddHours(-zone)
-                Dim expected As Double = sidereal.LocalApparentGreenwichSiderealTime(astro.Julday2(n.Year, n.Month, n.Day + n.TimeOfDay.TotalDays, True), 0)
+                Dim expected As Double = sidereal.LocalApparentSiderealTime(astro.Julday2(n.Year, n.Month, n.Day + n.TimeOfDay.TotalDays, True), 0)
                 Dim shown As Double = TimeSpan.Parse(f.lblSide.Text).TotalHours
                 Assert.InRange((shown - expected + 36) Mod 24 - 12, -0.002, 0.002)
             Next
@@ -76,7 +76,7 @@ Public Class AstroTabTests
             f.txtLongD.Text = CStr(Math.Abs(longitude)) : f.txtLongM.Text = "0" : f.txtLongS.Text = "0" : f.cmbEW.SelectedIndex = If(longitude >= 0, 1, 0)
             Answering(Sub() f.btnSave.PerformClick())
             Dim saved() As String = {f.lblSunState.Text, f.lblMoonAlt.Text}
-            f.TabControlEX1.SelectedTab = f.PicMoon1
+            f.TabControlEX1.SelectedTab = f.TabPageAstro
             f.btnUpdate.PerformClick()
             Assert.Equal(saved(0), f.lblSunState.Text)
             Assert.InRange(CDbl(f.lblMoonAlt.Text.TrimEnd("°"c)) - CDbl(saved(1).TrimEnd("°"c)), -0.2, 0.2)
@@ -99,7 +99,7 @@ Public Class AstroTabTests
     <Fact>
     Public Sub PlannerSwitchesBetweenTodayAndTomorrow()
         Dim f As Form1 = Window.Fresh()
-        f.TabControlEX1.SelectedTab = f.PicMoon1
+        f.TabControlEX1.SelectedTab = f.TabPageAstro
         Dim today As Image = f.picPlanner.Image
         f.btnDay.PerformClick()
         Assert.Equal("<<", f.btnDay.Text)

@@ -18,7 +18,7 @@ Public Class AstroTests
         AssertHms(13, 10, 46.1351, sidereal.ApparentGreenwichSiderealTime(jd))
         ' At 19h21m UT the apparent time is 8h34m56.853s; Washington lies at 77d03'56" west.
         Dim west As Double = coordxform.DMSToDegrees(77, 3, 56, True)
-        Dim local As Double = sidereal.LocalApparentGreenwichSiderealTime(astro.Julday2(1987, 4, 10 + (19 + 21 / 60) / 24, True), west)
+        Dim local As Double = sidereal.LocalApparentSiderealTime(astro.Julday2(1987, 4, 10 + (19 + 21 / 60) / 24, True), west)
         Assert.Equal(coordxform.DMSToDegrees(8, 34, 56.853, True) - west / 15, local, 0.001 / 3600)
     End Sub
 

@@ -1,7 +1,7 @@
 Imports System.Diagnostics
 
 ''' <summary>
-''' The serial jobs, against the sensor stand-in on COM5.
+''' Connecting, polling, heater, relay and calibration, against the sensor stand-in on COM5.
 ''' </summary>
 Public Class SensorTests
 
